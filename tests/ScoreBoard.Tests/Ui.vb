@@ -1,0 +1,120 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' One UI thread for all tests: the program's forms and their default instances live on it, and
+''' the tests reach them through Run (wait) and Begin (for clicks that open a modal box).
+''' </summary>
+Public Module Ui
+    Private pump As Control
+
+    Private Sub EnsureThread()
+        If pump IsNot Nothing Then Return
+        Dim ready As New ManualResetEvent(False)
+        Dim t As New Thread(Sub()
+                                pump = New Control()
+                                pump.CreateControl()
+                                Dim h = pump.Handle
+                                ready.Set()
+                                Application.Run()
+                            End Sub)
+        t.IsBackground = True
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        ready.WaitOne()
+    End Sub
+
+    Public Function Run(Of T)(f As Func(Of T)) As T
+        EnsureThread()
+        Return CType(pump.Invoke(f), T)
+    End Function
+
+    Public Sub Run(a As Action)
+        EnsureThread()
+        pump.Invoke(a)
+    End Sub
+
+    ''' <summary>Starts a click that opens a modal box; End waits for it once the box is answered.</summary>
+    Public Function Begin(a As Action) As IAsyncResult
+        EnsureThread()
+        Return pump.BeginInvoke(a)
+    End Function
+
+    Public Sub [End](r As IAsyncResult)
+        Assert.True(r.AsyncWaitHandle.WaitOne(10000), "the click did not return")
+        pump.EndInvoke(r)
+    End Sub
+
+    ''' <summary>Waits for the next open form of type T (a dialog or a message box).</summary>
+    Public Function WaitForm(Of T As Form)(Optional typeName As String = Nothing) As T
+        For i = 1 To 200
+            Dim f = Run(Function() Application.OpenForms.Cast(Of Form)().LastOrDefault(
+                Function(o) o.Visible AndAlso TypeOf o Is T AndAlso (typeName Is Nothing OrElse o.GetType().Name = typeName)))
+            If f IsNot Nothing Then Return CType(f, T)
+            Thread.Sleep(50)
+        Next
+        Throw New TimeoutException("no " & If(typeName, GetType(T).Name) & " opened")
+    End Function
+
+    ''' <summary>Answers the next message box with the given button and returns its message.</summary>
+    Public Function Answer(result As DialogResult) As String
+        Dim box = WaitForm(Of Form)("MessageBoxForm")
+        Dim text = Run(Function()
+                           box.DialogResult = result
+                           Return CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
+                       End Function)
+        For i = 1 To 100
+            If Not Run(Function() box.Visible) Then Exit For
+            Thread.Sleep(20)
+        Next
+        Return text
+    End Function
+
+    ''' <summary>Raises a protected On... event method, as a mouse click or a key does.</summary>
+    Public Sub Raise(c As Control, method As String, e As EventArgs)
+        Run(Sub() c.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e}))
+    End Sub
+End Module
+
+''' <summary>
+''' Starts the main window as the program does (its default instance shown, Load run) in a new
+''' working folder, and closes it afterwards.
+''' </summary>
+Public MustInherit Class BoardTest
+    Implements IDisposable
+
+    Protected ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "sb" & Guid.NewGuid().ToString("N"))
+    Protected ReadOnly Main As ScoreBoard.frmMain
+
+    Protected Sub New()
+        Directory.CreateDirectory(Folder)
+        Directory.SetCurrentDirectory(Folder)
+        Main = Run(Function()
+                       Dim f = ScoreBoard.My.MyProject.Forms.frmMain
+                       f.Show()
+                       Return f
+                   End Function)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Run(Sub()
+                For Each f In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+                    If f IsNot Main Then f.DialogResult = DialogResult.Cancel : f.Close()
+                Next
+            End Sub)
+        Run(Sub()
+                Main.Close()
+                ScoreBoard.My.MyProject.Forms.frmMain = Nothing
+            End Sub)
+    End Sub
+
+    ''' <summary>The text of the status bar.</summary>
+    Protected ReadOnly Property Status As String
+        Get
+            Return Run(Function() Main.Message.Text)
+        End Get
+    End Property
+End Class
