@@ -697,6 +697,22 @@ Partial Public Class frmMain
 
     End Sub
 
+    Private Sub PictureBox5_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox5.Paint
+
+        ' △の中の丸: 赤はレコード(FileMode 1)、青はシミュレーション(2)、黄は保存中(3)、0 は丸なし
+        e.Graphics.Clear(SystemColors.Control)
+        Select Case FileMode
+            Case 1
+                e.Graphics.FillEllipse(Brushes.Red, 6, 3, 5, 5)
+            Case 2
+                e.Graphics.FillEllipse(Brushes.Blue, 6, 3, 5, 5)
+            Case 3
+                e.Graphics.FillEllipse(Brushes.Yellow, 6, 3, 5, 5)
+        End Select
+        e.Graphics.DrawPolygon(Pens.Black, New Point() {New Point(8, 0), New Point(0, 8), New Point(16, 8)})
+
+    End Sub
+
     Private Sub PictureBox5_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox5.MouseClick
 
         ' Saving needs a license key and FileMode 1. Any other mode only shows the notice asking

@@ -117,4 +117,63 @@ Public MustInherit Class BoardTest
             Return Run(Function() Main.Message.Text)
         End Get
     End Property
+
+    ''' <summary>The match log (ListBox1), one item a line.</summary>
+    Protected ReadOnly Property Log As List(Of String)
+        Get
+            Return Run(Function() Main.ListBox1.Items.Cast(Of Object)().Select(Function(o) CStr(o)).ToList())
+        End Get
+    End Property
+
+    Protected Function Points() As String
+        Return Run(Function() Main.Points1.Text & "-" & Main.Points2.Text)
+    End Function
+
+    Protected Function Games() As String
+        Return Run(Function() Main.GameCount1.Text & "-" & Main.GameCount2.Text)
+    End Function
+
+    Protected Sub Click(b As Button)
+        Run(Sub() b.PerformClick())
+    End Sub
+
+    ''' <summary>
+    ''' Tools &gt; プレイヤー through frmSub, as a user fills it in; a box that asks about the
+    ''' two-game margin is answered with twoUp.
+    ''' </summary>
+    Protected Sub Register(p1 As String, p2 As String, Optional title As String = "OPEN",
+                           Optional sets As Integer = 3, Optional games As Integer = 6, Optional deuce As Integer = 0,
+                           Optional server As Integer = 1, Optional rightEnd As Boolean = False, Optional ball As String = "7",
+                           Optional twoUp As DialogResult = DialogResult.None)
+        Dim r = Begin(Sub() Main.プレイヤーToolStripMenuItem.PerformClick())
+        Dim d = WaitForm(Of ScoreBoard.frmSub)()
+        Run(Sub()
+                d.TextBox1.Text = title
+                d.TextBox2.Text = p1
+                d.TextBox3.Text = p2
+                d.ComboBox1.Text = sets.ToString()
+                d.ComboBox2.Text = games.ToString()
+                d.ComboBox3.SelectedIndex = deuce
+                d.ComboBox4.Text = ball
+                If server = 1 Then d.RadioButton1.Checked = True Else d.RadioButton2.Checked = True
+                If rightEnd Then d.RadioButton4.Checked = True Else d.RadioButton3.Checked = True
+                d.Button1.PerformClick()
+            End Sub)
+        If twoUp <> DialogResult.None Then Answer(twoUp)
+        [End](r)
+    End Sub
+
+    ''' <summary>Registers two players and clicks START.</summary>
+    Protected Sub StartMatch(Optional sets As Integer = 3, Optional games As Integer = 6, Optional deuce As Integer = 0,
+                             Optional ball As String = "7", Optional twoUp As DialogResult = DialogResult.None)
+        Register("T. Alpha", "Y. Beta", sets:=sets, games:=games, deuce:=deuce, ball:=ball, twoUp:=twoUp)
+        Click(Main.btnSTART)
+    End Sub
+
+    ''' <summary>Adds n points to the top (PLAYER1) or bottom player.</summary>
+    Protected Sub Score(top As Boolean, Optional n As Integer = 1)
+        For i = 1 To n
+            Click(If(top, Main.btnADD_T, Main.btnADD_B))
+        Next
+    End Sub
 End Class
