@@ -1,0 +1,204 @@
+Imports System.IO
+Imports System.Text
+
+Public Class WindowTests
+    Inherits BoardTest
+
+    ''' <summary>The name file as the program writes it under Mono: one file named with backslashes.</summary>
+    Private ReadOnly Property NameList As String
+        Get
+            Return Path.Combine(Folder, ".\Registfile\namelist.txt")
+        End Get
+    End Property
+
+    Private ReadOnly names As String() = {"Ann", "Bob", "Cid", "Dan", "Eve", "Fay"}
+
+    ''' <summary>Entry slot i of the matchup window (slots 2 and up are made at Load).</summary>
+    Private Shared Function Slot(m As ScoreBoard.frmCombination, i As Integer) As ComboBox
+        Return CType(m.Controls.Find("CmbNo" & i.ToString("00"), False).Single(), ComboBox)
+    End Function
+
+    <Fact>
+    Public Sub OptionsAreRefusedBeforeRegistrationAndThenMoveTheServe()
+        Dim r = Begin(Sub() Main.オプションToolStripMenuItem.PerformClick())
+        Assert.Equal("この作業はプレイヤーの登録後でなければ選択できません。", Answer(DialogResult.OK))
+        [End](r)
+
+        Register("T. Alpha", "Y. Beta")
+        r = Begin(Sub() Main.オプションToolStripMenuItem.PerformClick())
+        Dim d = WaitForm(Of ScoreBoard.frmSub)()
+        Run(Sub()
+                Assert.Equal({"OPEN", "T. Alpha", "Y. Beta"}, {d.TextBox1.Text, d.TextBox2.Text, d.TextBox3.Text})
+                Assert.True(d.TextBox1.ReadOnly AndAlso d.TextBox2.ReadOnly AndAlso d.TextBox3.ReadOnly)
+                d.RadioButton2.Checked = True
+                d.Button1.PerformClick()
+            End Sub)
+        [End](r)
+        Run(Sub()
+                Assert.Equal(SystemColors.Window, Main.PLAYER1.BackColor)
+                Assert.Equal(SystemColors.GradientActiveCaption, Main.PLAYER2.BackColor)
+                Assert.Equal(2, CInt(Main.FirstSrvr))
+            End Sub)
+        Assert.Equal("ゲームの開始と同時にスタートボタンをクリックして下さい。", Status)
+    End Sub
+
+    <Fact>
+    Public Sub EntryInsertsRefusesDuplicatesAndDeletes()
+        Dim r = Begin(Sub() Main.エントリーToolStripMenuItem.PerformClick())
+        Dim g = WaitForm(Of ScoreBoard.garviza)()
+        For Each name In {"Alpha", "Beta"}
+            Dim c = Begin(Sub()
+                              g.ComboBox1.Text = name
+                              g.Button1.PerformClick()
+                          End Sub)
+            Assert.Equal("プレイヤーの編集作業を続けますか？", Answer(DialogResult.Yes))
+            [End](c)
+        Next
+        Assert.Equal({"Alpha", "Beta"}, File.ReadAllLines(NameList, Encoding.Default))
+        Assert.Equal({NameList}, Directory.GetFiles(Folder, "*namelist*"))
+
+        Dim d = Begin(Sub()
+                          g.ComboBox1.Text = "Alpha"
+                          g.Button1.PerformClick()
+                      End Sub)
+        Assert.Equal("""Alpha"" は既に登録されています。", Answer(DialogResult.OK))
+        Answer(DialogResult.Yes)
+        [End](d)
+        Assert.Equal({"Alpha", "Beta"}, File.ReadAllLines(NameList, Encoding.Default))
+
+        d = Begin(Sub()
+                      g.ComboBox1.Text = "Alpha"
+                      g.Button2.PerformClick()
+                  End Sub)
+        Assert.Equal("プレイヤーの編集作業を続けますか？", Answer(DialogResult.No))
+        [End](d)
+        [End](r)
+        Assert.Equal({"Beta"}, File.ReadAllLines(NameList, Encoding.Default))
+    End Sub
+
+    <Fact>
+    Public Sub EntryListsTheFileAndDropsItWithTheLastName()
+        File.WriteAllLines(NameList, {"Alpha"}, Encoding.Default)
+        Dim r = Begin(Sub() Main.エントリーToolStripMenuItem.PerformClick())
+        Dim g = WaitForm(Of ScoreBoard.garviza)()
+        Assert.Equal({"Alpha"}, Run(Function() g.ComboBox1.Items.Cast(Of String)().ToArray()))
+        Run(Sub() g.Button2.PerformClick()) ' DELETE with no name does nothing and asks nothing
+        Dim c = Begin(Sub()
+                          g.ComboBox1.Text = "Alpha"
+                          g.Button2.PerformClick()
+                      End Sub)
+        Answer(DialogResult.Yes)
+        [End](c)
+        Assert.True(Run(Function() g.Visible))
+        Assert.False(File.Exists(NameList))
+        Run(Sub() g.Close())
+        [End](r)
+    End Sub
+
+    <Fact>
+    Public Sub MatchupPutsTheFirstSinglesPairOnTheBoard()
+        Dim r = Begin(Sub() Main.マッチアップToolStripMenuItem.PerformClick())
+        Assert.StartsWith("　メンバー登録ファイル -namelist- が見当たりません", Answer(DialogResult.OK))
+        [End](r)
+        Assert.Empty(Run(Function() Application.OpenForms.OfType(Of ScoreBoard.frmCombination)().ToList()))
+
+        File.WriteAllLines(NameList, names, Encoding.Default)
+        Run(Sub() Main.マッチアップToolStripMenuItem.PerformClick())
+        Dim m = WaitForm(Of ScoreBoard.frmCombination)()
+        Try
+            Run(Sub()
+                    Assert.False(Main.マッチアップToolStripMenuItem.Enabled)
+                    ' Under Mono, dropping the prompt from slot 1 selects the prompt for a moment,
+                    ' which closes slot 2 again; ticking Singles opens the slots in order once more.
+                    Slot(m, 1).SelectedItem = names(0)
+                    m.chkSingles.Checked = True
+                    For i = 2 To 6 ' AUTO opens at three singles players
+                        Assert.True(Slot(m, i).Enabled)
+                        Assert.Equal(i > 3, m.btnMatch.Enabled)
+                        Slot(m, i).SelectedItem = names(i - 1)
+                    Next
+                    m.btnMatch.PerformClick()
+                    ' Six players use the six-player table: 1-2, 3-4, 5-6, 1-4, ...
+                    Assert.Equal({"(1) Ann", "(2) Bob", "(1) Ann", "(4) Dan"}, {m.Pair01.Text, m.Pair02.Text, m.Pair07.Text, m.Pair08.Text})
+                End Sub)
+            r = Begin(Sub() m.btnSet.PerformClick())
+            Assert.StartsWith("　スコア（起動）画面の「ツール」メニューの「プレイヤー」で", Answer(DialogResult.OK))
+            [End](r)
+            ' Xvfb has no window manager, so Activate raises no Activated event: the flag stays
+            ' set and Tools > プレイヤー is not opened by keys. The user opens it as the notice says.
+            Run(Sub()
+                    Assert.Equal({"Ann", "Bob", "SINGLES SCORE BOARD"}, {Main.PLAYER1.Text, Main.PLAYER2.Text, Main.Text})
+                    Assert.Equal(SystemColors.GradientActiveCaption, m.Pair01.BackColor)
+                    Assert.True(Main.PlayerMenuOpen)
+                    Assert.Empty(Application.OpenForms.OfType(Of ScoreBoard.frmSub)())
+                End Sub)
+            r = Begin(Sub() Main.プレイヤーToolStripMenuItem.PerformClick())
+            Dim p = WaitForm(Of ScoreBoard.frmSub)()
+            Run(Sub()
+                    Assert.Equal({"Ann", "Bob"}, {p.TextBox2.Text, p.TextBox3.Text})
+                    p.Close()
+                End Sub)
+            [End](r)
+
+            r = Begin(Sub() m.Close())
+            Assert.StartsWith("　この画面の情報を全て失いますが宜しいですか？", Answer(DialogResult.Yes))
+            [End](r)
+            Assert.True(Run(Function() Main.マッチアップToolStripMenuItem.Enabled))
+        Finally
+            ' A coloured pairing makes closing ask first; clear it so a failure cannot hang the cleanup.
+            Run(Sub() If Not m.IsDisposed Then m.Pair01.BackColor = SystemColors.Window)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MatchupDoublesNeedsFiveAndPutsThePairsOnTheBoard()
+        File.WriteAllLines(NameList, names, Encoding.Default)
+        Run(Sub() Main.マッチアップToolStripMenuItem.PerformClick())
+        Dim m = WaitForm(Of ScoreBoard.frmCombination)()
+        Try
+            Run(Sub()
+                    ' The first pick closes slot 2 again under Mono (see above); picking another
+                    ' name and back opens it.
+                    For Each n In {names(0), names(1), names(0)}
+                        Slot(m, 1).SelectedItem = n
+                    Next
+                    For i = 2 To 6
+                        Assert.True(Slot(m, i).Enabled)
+                        Assert.Equal(i > 5, m.btnMatch.Enabled)
+                        Slot(m, i).SelectedItem = names(i - 1)
+                    Next
+                    m.btnMatch.PerformClick()
+                    Assert.Equal({"(1) Ann" & vbCrLf & "(2) Bob", "(3) Cid" & vbCrLf & "(4) Dan"}, {m.Pair01.Text, m.Pair02.Text})
+                End Sub)
+            Dim r = Begin(Sub() m.btnSet.PerformClick())
+            Answer(DialogResult.OK)
+            [End](r)
+            Assert.Equal({"Ann" & vbCrLf & "Bob", "Cid" & vbCrLf & "Dan", "DOUBLES SCORE BOARD"},
+                         Run(Function() {Main.PLAYER1.Text, Main.PLAYER2.Text, Main.Text}))
+        Finally
+            Run(Sub() If Not m.IsDisposed Then m.Pair01.BackColor = SystemColors.Window)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WrongLicenseKeyIsRefused()
+        Dim r = Begin(Sub() Main.ライセンスキーToolStripMenuItem.PerformClick())
+        Dim d = WaitForm(Of ScoreBoard.frmLicense)()
+        Run(Sub()
+                For Each k In {d.KEY1, d.KEY2, d.KEY3, d.KEY4}
+                    k.Text = "0000"
+                Next
+            End Sub)
+        ' OK asks for the key again and keeps the dialog; Cancel closes it.
+        For Each answerWith In {DialogResult.OK, DialogResult.Cancel}
+            Dim c = Begin(Sub() d.Button1.PerformClick())
+            Assert.Equal("ライセンスキーの認証に失敗しました。" & vbCrLf & "再入力を行いますか？", Answer(answerWith))
+            [End](c)
+            Assert.Equal(answerWith = DialogResult.OK, Run(Function() d.Visible))
+        Next
+        [End](r)
+        Assert.Equal(0, Run(Function() CInt(Main.LicenseKey)))
+        Assert.False(Run(Function() Main.エクスポートToolStripMenuItem.Enabled))
+        Assert.True(Run(Function() Main.ライセンスキーToolStripMenuItem.Enabled))
+    End Sub
+End Class
