@@ -585,9 +585,10 @@ Partial Public Class frmMain
         End If
 
         ' The end-change notice is skipped only when the tie-break is already won, with one side
-        ' above 6 and a lead of at least 2. At 7-5 it is skipped, and at 6-6 or 7-6 it is shown.
-        ' The Booleans are joined with And, so both sides are always evaluated.
-        If Not (((p1 > 6) Or (p2 > 6)) And Math.Abs(p1 - p2) > 1) Then
+        ' at TbreakC or more and a lead of at least 2. In a 7-point tie-break it is skipped at 7-5,
+        ' and at 6-6 or 7-6 it is shown. The Booleans are joined with And, so both sides are always
+        ' evaluated.
+        If Not (((p1 > TbreakC - 1) Or (p2 > TbreakC - 1)) And Math.Abs(p1 - p2) > 1) Then
             Message.BackColor = SystemColors.Control
             Message.ForeColor = SystemColors.ControlText
             Message.Text = "エンド・チェンジです。"

@@ -2,17 +2,12 @@ Public Class MatchTests
     Inherits BoardTest
 
     Private Const TieAsk = "☆☆☆ タイ・ブレイクを行ないますか？ ☆☆☆     "
+    Private Const EndChangeBox = "●●● エンド・チェンジ ●●●     "
 
     ''' <summary>Clicks a point that opens boxes and answers them in order (OK if none given).</summary>
     Private Function Hit(top As Boolean, ParamArray answers() As DialogResult) As List(Of String)
         Dim b = If(top, Main.btnADD_T, Main.btnADD_B)
-        Dim r = Begin(Sub() b.PerformClick())
-        Dim texts As New List(Of String)
-        For Each a In If(answers.Length = 0, {DialogResult.OK}, answers)
-            texts.Add(Answer(a))
-        Next
-        [End](r)
-        Return texts
+        Return Confirm(Sub() b.PerformClick(), answers)
     End Function
 
     ''' <summary>Wins a game to love from 0-0; the game box is answered OK.</summary>
@@ -44,7 +39,7 @@ Public Class MatchTests
         For i = 1 To 2
             Score(True) : Score(False) : Score(True) : Score(False) : Score(True)
             Assert.Equal("次のポイントの後、エンド・チェンジです。", Status)
-            Assert.Equal({"●●● エンド・チェンジ ●●●     "}, Hit(False))
+            Assert.Equal({EndChangeBox}, Hit(False))
             Assert.Equal("エンド・チェンジです。", Status)
         Next
         Score(True)
@@ -61,6 +56,18 @@ Public Class MatchTests
         Assert.Equal("セット・ブレイクです。（エンド・チェンジを行なって下さい）", Status)
         Assert.Equal("0-0", Points())
         Assert.EndsWith(" 2nd SET - 1st GAME", Log.Last())
+    End Sub
+
+    <Fact>
+    Public Sub TenPointTieBreakChangesEndsUntilItIsWon()
+        StartMatch(sets:=1, games:=4, twoUp:=DialogResult.No)
+        Play(True, False, True, False, True)
+        Assert.StartsWith(" ７ポイント制", Game(False, DialogResult.OK, DialogResult.Yes, DialogResult.No)(2))
+        Score(True) : Score(False) : Score(True) : Score(False) : Score(True)
+        Assert.Equal({EndChangeBox}, Hit(False))
+        Score(True, 5)
+        Assert.Equal({EndChangeBox}, Hit(False))   ' 8-4 does not win a ten-point tie-break
+        Assert.Equal("8-4", Points())
     End Sub
 
     <Fact>
