@@ -46,20 +46,15 @@ Public Class FileTests
             End Sub)
         ' One step each 100 ms; the point followed by "!" (cancelled) is stepped over.
         Click(Main.btnSTART)
-        For i = 1 To 100
-            If Run(Function() Main.TimeD.Text) = "00:00:14" Then Exit For
-            Threading.Thread.Sleep(50)
-        Next
+        Assert.True(Within5s(Function() Main.TimeD.Text = "00:00:14"), "the replay does not reach the last point")
         Assert.Equal("30-15", Points())
-        Assert.Equal("00:00:14", Run(Function() Main.TimeD.Text))
     End Sub
 
     <Fact>
     Public Sub ExportAndSavingAreRefusedUnlicensed()
         Assert.False(Run(Function() Main.エクスポートToolStripMenuItem.Enabled))
-        Dim r = Begin(Sub() Raise(Main.PictureBox5, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 8, 5, 0)))
-        Assert.Contains("ライセンスキーを取得すると使用できるようになります。", Answer(DialogResult.OK))
-        [End](r)
+        Assert.Contains("ライセンスキーを取得すると使用できるようになります。",
+                        Confirm(Sub() Raise(Main.PictureBox5, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 8, 5, 0))).Single())
     End Sub
 
     <Fact>

@@ -3,35 +3,13 @@ Public Class ScoringTests
 
     Private Const Clock As String = "\d\d:\d\d:\d\d"
 
-    Private Function LastLog() As String
-        Dim l = Log
-        Return l(l.Count - 1)
-    End Function
-
     Private Sub Key(k As Keys)
         Raise(Main, "OnKeyDown", New KeyEventArgs(k))
     End Sub
 
-    ''' <summary>Waits up to 5 s for the UI to reach a state.</summary>
-    Private Function Within5s(f As Func(Of Boolean)) As Boolean
-        For i = 1 To 50
-            If Run(f) Then Return True
-            Threading.Thread.Sleep(100)
-        Next
-        Return False
-    End Function
-
-    ''' <summary>Runs a click that opens a box, answers it and returns the box's message.</summary>
-    Private Function Confirm(click As Action, result As DialogResult) As String
-        Dim r = Begin(click)
-        Dim text = Answer(result)
-        [End](r)
-        Return text
-    End Function
-
     <Fact>
     Public Sub StartNeedsNamesAndStopLogsTheScore()
-        Assert.Equal("プレイヤーの登録後でなければスタートできません。", Confirm(Sub() Main.btnSTART.PerformClick(), DialogResult.OK))
+        Assert.Equal("プレイヤーの登録後でなければスタートできません。", Confirm(Sub() Main.btnSTART.PerformClick(), DialogResult.OK).Single())
         Assert.Equal("START", Run(Function() Main.btnSTART.Text))
 
         StartMatch()
@@ -44,7 +22,7 @@ Public Class ScoringTests
         Assert.True(Within5s(Function() Main.TimeD.Text = "00:00:01"), "the match clock does not run")
         Score(True)
         Click(Main.btnSTART)
-        Assert.Matches("^\* " & Clock & " STOP A 2 {23}15 0 1 7 0 0$", LastLog())
+        Assert.Matches("^\* " & Clock & " STOP A 2 {23}15 0 1 7 0 0$", Log.Last())
         Assert.Equal("WARMup", Run(Function() Main.btnReStart.Text))
         Assert.False(Run(Function() Main.btnADD_T.Enabled))
         Assert.Equal("ゲームの再開と同時にスタートボタンをクリックして下さい。", Status)
@@ -54,9 +32,9 @@ Public Class ScoringTests
     Public Sub PointsGoThroughDeuceAndAdvantageToTheGame()
         StartMatch()
         Click(Main.btnADD_T)
-        Assert.Matches("^\+ " & Clock & " P-1$", LastLog())
+        Assert.Matches("^\+ " & Clock & " P-1$", Log.Last())
         Raise(Main.PLAYER2, "OnClick", EventArgs.Empty)
-        Assert.Matches("^\+ " & Clock & " P-2$", LastLog())
+        Assert.Matches("^\+ " & Clock & " P-2$", Log.Last())
         Key(Keys.F1)                       ' PLAYER1 serves from end 1: F1 is his side
         Key(Keys.F12)
         Assert.Equal("30-30", Points())
@@ -70,10 +48,10 @@ Public Class ScoringTests
         Assert.Equal("Deuce :  2 times", Run(Function() If(Main.Label13.Visible, Main.Label13.Text, "")))
         Click(Main.btnADD_T)
         Assert.Equal("Game won by T. Alpha, Game count 1 game to 0.  ",
-                     Confirm(Sub() Main.btnADD_T.PerformClick(), DialogResult.OK))
+                     Confirm(Sub() Main.btnADD_T.PerformClick(), DialogResult.OK).Single())
         Assert.Equal("1-0", Games())
         Assert.Equal("0-0", Points())
-        Assert.Matches("^\* " & Clock & " 2nd GAME$", LastLog())
+        Assert.Matches("^\* " & Clock & " 2nd GAME$", Log.Last())
         Key(Keys.F1)                       ' now PLAYER2 serves, so F1 scores for him
         Assert.Equal("0-15", Points())
     End Sub
@@ -87,15 +65,15 @@ Public Class ScoringTests
         Assert.Equal(Color.Orange, Run(Function() Main.Points1.BackColor))
         Click(Main.btnSUB)
         Assert.Equal("15-15", Points())
-        Assert.Matches("^- " & Clock & " P-1$", LastLog())
+        Assert.Matches("^- " & Clock & " P-1$", Log.Last())
         Run(Sub() Main.rdoSUB_B.PerformClick())
         Click(Main.btnSUB)
         Assert.Equal("15-0", Points())
-        Assert.Matches("^- " & Clock & " P-2$", LastLog())
+        Assert.Matches("^- " & Clock & " P-2$", Log.Last())
         Assert.True(Run(Function() Main.rdoSUB_N.Checked AndAlso Not Main.btnSUB.Enabled))
         Raise(Main.Points1, "OnClick", EventArgs.Empty)
         Assert.Equal("0-0", Points())
-        Assert.Matches("^- " & Clock & " P-1$", LastLog())
+        Assert.Matches("^- " & Clock & " P-1$", Log.Last())
     End Sub
 
     <Fact>
@@ -109,13 +87,13 @@ Public Class ScoringTests
             End Sub)
         Click(Main.btnLet)                 ' a let replays the same (second) serve
         Assert.Equal("Second", Run(Function() Main.Label14.Text))
-        Assert.Equal("フォルトをキャンセルしますか？", Confirm(Sub() Main.btnFcancel.PerformClick(), DialogResult.Yes))
+        Assert.Equal("フォルトをキャンセルしますか？", Confirm(Sub() Main.btnFcancel.PerformClick(), DialogResult.Yes).Single())
         Run(Sub()
                 Assert.Equal("First", Main.Label14.Text)
                 Assert.False(Main.btnFcancel.Enabled)
             End Sub)
         Click(Main.btnFault)
-        Assert.Equal("ダブルフォルトです！", Confirm(Sub() Main.btnFault.PerformClick(), DialogResult.Cancel))
+        Assert.Equal("ダブルフォルトです！", Confirm(Sub() Main.btnFault.PerformClick(), DialogResult.Cancel).Single())
         Assert.Equal("0-0", Points())
         Assert.Equal("Second", Run(Function() Main.Label14.Text))
         Confirm(Sub() Main.btnFault.PerformClick(), DialogResult.OK)
@@ -160,7 +138,7 @@ Public Class ScoringTests
         Confirm(Sub() Main.btnADD_T.PerformClick(), DialogResult.OK)
         Score(False)
         Assert.Equal(SystemColors.Window, Run(Function() Main.PLAYER1.BackColor))
-        Assert.Equal("ポイントと経過時間をリセットして試合を再開します。", Confirm(Sub() Main.btnReStart.PerformClick(), DialogResult.OK))
+        Assert.Equal("ポイントと経過時間をリセットして試合を再開します。", Confirm(Sub() Main.btnReStart.PerformClick(), DialogResult.OK).Single())
         Assert.Equal("0-0", Points())
         Assert.Equal("-", Games())
         Run(Sub()
@@ -203,10 +181,10 @@ Public Class ScoringTests
         Assert.Equal("40-40", Points())
         Assert.Equal(Color.Red, Run(Function() Main.Label13.ForeColor))
         Confirm(Sub() Main.btnADD_B.PerformClick(), DialogResult.Cancel)
-        Assert.Matches("^! " & Clock & " CANCEL$", LastLog())
+        Assert.Matches("^! " & Clock & " CANCEL$", Log.Last())
         Assert.True(Run(Function() Main.Label13.Visible))
         Assert.Equal("Game won by T. Alpha, Game count 1 game to 0.  ",
-                     Confirm(Sub() Main.btnADD_T.PerformClick(), DialogResult.OK))
+                     Confirm(Sub() Main.btnADD_T.PerformClick(), DialogResult.OK).Single())
         Assert.Equal("1-0", Games())
         Assert.False(Run(Function() Main.Label13.Visible))
         Assert.Equal(1, Run(Function() Main.Advtg))
@@ -223,8 +201,8 @@ Public Class ScoringTests
                 Assert.Equal(Color.Red, Main.Label13.ForeColor)
             End Sub)
         Assert.Equal("Game won by Y. Beta, Game count 1 game to 0.  ",
-                     Confirm(Sub() Main.btnADD_B.PerformClick(), DialogResult.Cancel))
-        Assert.Matches("^! " & Clock & " CANCEL$", LastLog())
+                     Confirm(Sub() Main.btnADD_B.PerformClick(), DialogResult.Cancel).Single())
+        Assert.Matches("^! " & Clock & " CANCEL$", Log.Last())
         Assert.Equal("0-0", Games())
         Assert.Equal("40-40", Points())
         Assert.Equal(SystemColors.ControlText, Run(Function() Main.Points2.ForeColor))

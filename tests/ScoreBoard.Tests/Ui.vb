@@ -138,6 +138,29 @@ Public MustInherit Class BoardTest
     End Sub
 
     ''' <summary>
+    ''' Runs a click that opens message boxes, answers them in order (OK where none is given) and
+    ''' returns their messages.
+    ''' </summary>
+    Protected Function Confirm(click As Action, ParamArray answers() As DialogResult) As List(Of String)
+        Dim r = Begin(click)
+        Dim texts As New List(Of String)
+        For Each a In If(answers.Length = 0, {DialogResult.OK}, answers)
+            texts.Add(Answer(a))
+        Next
+        [End](r)
+        Return texts
+    End Function
+
+    ''' <summary>Waits up to 5 s for the UI to reach a state.</summary>
+    Protected Function Within5s(f As Func(Of Boolean)) As Boolean
+        For i = 1 To 50
+            If Run(f) Then Return True
+            Threading.Thread.Sleep(100)
+        Next
+        Return False
+    End Function
+
+    ''' <summary>
     ''' Tools &gt; プレイヤー through frmSub, as a user fills it in; a box that asks about the
     ''' two-game margin is answered with twoUp.
     ''' </summary>

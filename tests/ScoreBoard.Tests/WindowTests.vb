@@ -20,12 +20,10 @@ Public Class WindowTests
 
     <Fact>
     Public Sub OptionsAreRefusedBeforeRegistrationAndThenMoveTheServe()
-        Dim r = Begin(Sub() Main.オプションToolStripMenuItem.PerformClick())
-        Assert.Equal("この作業はプレイヤーの登録後でなければ選択できません。", Answer(DialogResult.OK))
-        [End](r)
+        Assert.Equal("この作業はプレイヤーの登録後でなければ選択できません。", Confirm(Sub() Main.オプションToolStripMenuItem.PerformClick()).Single())
 
         Register("T. Alpha", "Y. Beta")
-        r = Begin(Sub() Main.オプションToolStripMenuItem.PerformClick())
+        Dim r = Begin(Sub() Main.オプションToolStripMenuItem.PerformClick())
         Dim d = WaitForm(Of ScoreBoard.frmSub)()
         Run(Sub()
                 Assert.Equal({"OPEN", "T. Alpha", "Y. Beta"}, {d.TextBox1.Text, d.TextBox2.Text, d.TextBox3.Text})
@@ -97,9 +95,7 @@ Public Class WindowTests
 
     <Fact>
     Public Sub MatchupPutsTheFirstSinglesPairOnTheBoard()
-        Dim r = Begin(Sub() Main.マッチアップToolStripMenuItem.PerformClick())
-        Assert.StartsWith("　メンバー登録ファイル -namelist- が見当たりません", Answer(DialogResult.OK))
-        [End](r)
+        Assert.StartsWith("　メンバー登録ファイル -namelist- が見当たりません", Confirm(Sub() Main.マッチアップToolStripMenuItem.PerformClick()).Single())
         Assert.Empty(Run(Function() Application.OpenForms.OfType(Of ScoreBoard.frmCombination)().ToList()))
 
         File.WriteAllLines(NameList, names, Encoding.Default)
@@ -121,9 +117,7 @@ Public Class WindowTests
                     ' Six players use the six-player table: 1-2, 3-4, 5-6, 1-4, ...
                     Assert.Equal({"(1) Ann", "(2) Bob", "(1) Ann", "(4) Dan"}, {m.Pair01.Text, m.Pair02.Text, m.Pair07.Text, m.Pair08.Text})
                 End Sub)
-            r = Begin(Sub() m.btnSet.PerformClick())
-            Assert.StartsWith("　スコア（起動）画面の「ツール」メニューの「プレイヤー」で", Answer(DialogResult.OK))
-            [End](r)
+            Assert.StartsWith("　スコア（起動）画面の「ツール」メニューの「プレイヤー」で", Confirm(Sub() m.btnSet.PerformClick()).Single())
             ' Xvfb has no window manager, so Activate raises no Activated event: the flag stays
             ' set and Tools > プレイヤー is not opened by keys. The user opens it as the notice says.
             Run(Sub()
@@ -132,7 +126,7 @@ Public Class WindowTests
                     Assert.True(Main.PlayerMenuOpen)
                     Assert.Empty(Application.OpenForms.OfType(Of ScoreBoard.frmSub)())
                 End Sub)
-            r = Begin(Sub() Main.プレイヤーToolStripMenuItem.PerformClick())
+            Dim r = Begin(Sub() Main.プレイヤーToolStripMenuItem.PerformClick())
             Dim p = WaitForm(Of ScoreBoard.frmSub)()
             Run(Sub()
                     Assert.Equal({"Ann", "Bob"}, {p.TextBox2.Text, p.TextBox3.Text})
@@ -140,9 +134,7 @@ Public Class WindowTests
                 End Sub)
             [End](r)
 
-            r = Begin(Sub() m.Close())
-            Assert.StartsWith("　この画面の情報を全て失いますが宜しいですか？", Answer(DialogResult.Yes))
-            [End](r)
+            Assert.StartsWith("　この画面の情報を全て失いますが宜しいですか？", Confirm(Sub() m.Close(), DialogResult.Yes).Single())
             Assert.True(Run(Function() Main.マッチアップToolStripMenuItem.Enabled))
         Finally
             ' A coloured pairing makes closing ask first; clear it so a failure cannot hang the cleanup.
@@ -170,9 +162,7 @@ Public Class WindowTests
                     m.btnMatch.PerformClick()
                     Assert.Equal({"(1) Ann" & vbCrLf & "(2) Bob", "(3) Cid" & vbCrLf & "(4) Dan"}, {m.Pair01.Text, m.Pair02.Text})
                 End Sub)
-            Dim r = Begin(Sub() m.btnSet.PerformClick())
-            Answer(DialogResult.OK)
-            [End](r)
+            Confirm(Sub() m.btnSet.PerformClick())
             Assert.Equal({"Ann" & vbCrLf & "Bob", "Cid" & vbCrLf & "Dan", "DOUBLES SCORE BOARD"},
                          Run(Function() {Main.PLAYER1.Text, Main.PLAYER2.Text, Main.Text}))
         Finally
@@ -191,9 +181,7 @@ Public Class WindowTests
             End Sub)
         ' OK asks for the key again and keeps the dialog; Cancel closes it.
         For Each answerWith In {DialogResult.OK, DialogResult.Cancel}
-            Dim c = Begin(Sub() d.Button1.PerformClick())
-            Assert.Equal("ライセンスキーの認証に失敗しました。" & vbCrLf & "再入力を行いますか？", Answer(answerWith))
-            [End](c)
+            Assert.Equal("ライセンスキーの認証に失敗しました。" & vbCrLf & "再入力を行いますか？", Confirm(Sub() d.Button1.PerformClick(), answerWith).Single())
             Assert.Equal(answerWith = DialogResult.OK, Run(Function() d.Visible))
         Next
         [End](r)
