@@ -16,7 +16,6 @@ Public Module Ui
         Dim ready As New ManualResetEvent(False)
         Dim t As New Thread(Sub()
                                 pump = New Control()
-                                pump.CreateControl()
                                 Dim h = pump.Handle
                                 ready.Set()
                                 Application.Run()
@@ -59,7 +58,10 @@ Public Module Ui
         Throw New TimeoutException("no " & If(typeName, GetType(T).Name) & " opened")
     End Function
 
-    ''' <summary>Answers the next message box with the given button and returns its message.</summary>
+    ''' <summary>
+    ''' Answers the next message box (Mono's MessageBoxForm) with the given button and returns its
+    ''' message.
+    ''' </summary>
     Public Function Answer(result As DialogResult) As String
         Dim box = WaitForm(Of Form)("MessageBoxForm")
         Dim text = Run(Function()
