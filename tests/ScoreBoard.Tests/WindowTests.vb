@@ -45,31 +45,24 @@ Public Class WindowTests
         Dim r = Begin(Sub() Main.エントリーToolStripMenuItem.PerformClick())
         Dim g = WaitForm(Of ScoreBoard.garviza)()
         For Each name In {"Alpha", "Beta"}
-            Dim c = Begin(Sub()
-                              g.ComboBox1.Text = name
-                              g.Button1.PerformClick()
-                          End Sub)
-            Assert.Equal("プレイヤーの編集作業を続けますか？", Answer(DialogResult.Yes))
-            [End](c)
+            Assert.Equal({"プレイヤーの編集作業を続けますか？"}, Confirm(Sub()
+                                                               g.ComboBox1.Text = name
+                                                               g.Button1.PerformClick()
+                                                           End Sub, DialogResult.Yes))
         Next
         Assert.Equal({"Alpha", "Beta"}, File.ReadAllLines(NameList, Encoding.Default))
         Assert.Equal({NameList}, Directory.GetFiles(Folder, "*namelist*"))
 
-        Dim d = Begin(Sub()
-                          g.ComboBox1.Text = "Alpha"
-                          g.Button1.PerformClick()
-                      End Sub)
-        Assert.Equal("""Alpha"" は既に登録されています。", Answer(DialogResult.OK))
-        Answer(DialogResult.Yes)
-        [End](d)
+        Assert.Equal("""Alpha"" は既に登録されています。", Confirm(Sub()
+                                                        g.ComboBox1.Text = "Alpha"
+                                                        g.Button1.PerformClick()
+                                                    End Sub, DialogResult.OK, DialogResult.Yes)(0))
         Assert.Equal({"Alpha", "Beta"}, File.ReadAllLines(NameList, Encoding.Default))
 
-        d = Begin(Sub()
-                      g.ComboBox1.Text = "Alpha"
-                      g.Button2.PerformClick()
-                  End Sub)
-        Assert.Equal("プレイヤーの編集作業を続けますか？", Answer(DialogResult.No))
-        [End](d)
+        Assert.Equal({"プレイヤーの編集作業を続けますか？"}, Confirm(Sub()
+                                                           g.ComboBox1.Text = "Alpha"
+                                                           g.Button2.PerformClick()
+                                                       End Sub, DialogResult.No))
         [End](r)
         Assert.Equal({"Beta"}, File.ReadAllLines(NameList, Encoding.Default))
     End Sub
@@ -81,12 +74,10 @@ Public Class WindowTests
         Dim g = WaitForm(Of ScoreBoard.garviza)()
         Assert.Equal({"Alpha"}, Run(Function() g.ComboBox1.Items.Cast(Of String)().ToArray()))
         Run(Sub() g.Button2.PerformClick()) ' DELETE with no name does nothing and asks nothing
-        Dim c = Begin(Sub()
-                          g.ComboBox1.Text = "Alpha"
-                          g.Button2.PerformClick()
-                      End Sub)
-        Answer(DialogResult.Yes)
-        [End](c)
+        Confirm(Sub()
+                    g.ComboBox1.Text = "Alpha"
+                    g.Button2.PerformClick()
+                End Sub, DialogResult.Yes)
         Assert.True(Run(Function() g.Visible))
         Assert.False(File.Exists(NameList))
         Run(Sub() g.Close())
