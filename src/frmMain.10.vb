@@ -25,12 +25,17 @@ Partial Public Class frmMain
 
             If Points1.Text = "" Then
                 pts(0) = 0
+            ElseIf Points1.Text = "AD" Then
+                ' "AD" is no number; it counts as a point played.
+                pts(0) = -1
             Else
                 pts(0) = CByte(Points1.Text)
             End If
 
             If Points2.Text = "" Then
                 pts(1) = 0
+            ElseIf Points2.Text = "AD" Then
+                pts(1) = -1
             Else
                 pts(1) = CByte(Points2.Text)
             End If
@@ -433,6 +438,8 @@ Partial Public Class frmMain
 
                 ' Log entries are skipped while replaying from file (FileMode 2 or more).
                 If FileMode < 2 Then TimeRecord("-", "P-1")
+                ' Called with the scores after the undo, so the serve marker follows the new total.
+                Call TieReplaceServer(pts(0), pts(1))
 
             ElseIf rdoSUB_B.Checked Or btn < 0 Then
                 pts(1) -= 1
@@ -467,11 +474,9 @@ Partial Public Class frmMain
                 End Select
 
                 If FileMode < 2 Then TimeRecord("-", "P-2")
+                Call TieReplaceServer(pts(0), pts(1))
 
             End If
-
-            ' Called with the scores after the undo, so the serve marker follows the new total.
-            Call TieReplaceServer(pts(0), pts(1))
 
         Else
 

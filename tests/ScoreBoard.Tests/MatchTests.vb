@@ -70,6 +70,38 @@ Public Class MatchTests
         Assert.Equal("8-4", Points())
     End Sub
 
+    ''' <summary>Ticks the Tie Break box as a click does.</summary>
+    Private Function TickTieBreak(ParamArray answers() As DialogResult) As List(Of String)
+        Return Confirm(Sub() Main.chkTieBreak.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main.chkTieBreak, {EventArgs.Empty}), answers)
+    End Function
+
+    <Fact>
+    Public Sub TieBreakBoxIsRefusedAtAdvantage()
+        StartMatch()
+        Score(True, 3) : Score(False, 3) : Score(True)
+        Assert.Equal({"現在タイ・ブレイクは選択できません！"}, TickTieBreak())
+        Assert.False(Run(Function() Main.chkTieBreak.Checked))
+        Assert.Equal("AD-40", Points())
+    End Sub
+
+    ''' <summary>F5/F8 on a side at 0 change nothing in a tie-break; on a side with a point they take it back.</summary>
+    <Fact>
+    Public Sub TieBreakUndoKeysLeaveTheServerAtZero()
+        StartMatch()
+        Assert.Equal({TieAsk}, TickTieBreak(DialogResult.Yes, DialogResult.Yes).Take(1))
+        Dim lines = Log.Count
+        Key(Keys.F5)
+        Key(Keys.F8)
+        Assert.Equal(1, Run(Function() CInt(Main.ServePstn)))
+        Assert.Equal(lines, Log.Count)
+        Score(True)
+        Assert.Equal(4, Run(Function() CInt(Main.ServePstn)))
+        Key(Keys.F5)
+        Key(Keys.F8)
+        Assert.Equal("0-0", Points())
+        Assert.Equal(1, Run(Function() CInt(Main.ServePstn)))
+    End Sub
+
     <Fact>
     Public Sub OneSetMatchEndsWithGameSetAndMatch()
         StartMatch(sets:=1, games:=6)

@@ -3,10 +3,6 @@ Public Class ScoringTests
 
     Private Const Clock As String = "\d\d:\d\d:\d\d"
 
-    Private Sub Key(k As Keys)
-        Raise(Main, "OnKeyDown", New KeyEventArgs(k))
-    End Sub
-
     <Fact>
     Public Sub StartNeedsNamesAndStopLogsTheScore()
         Assert.Equal("プレイヤーの登録後でなければスタートできません。", Confirm(Sub() Main.btnSTART.PerformClick(), DialogResult.OK).Single())

@@ -195,6 +195,11 @@ Public MustInherit Class BoardTest
         Click(Main.btnSTART)
     End Sub
 
+    ''' <summary>A key pressed on the main window (its KeyDown).</summary>
+    Protected Sub Key(k As Keys)
+        Raise(Main, "OnKeyDown", New KeyEventArgs(k))
+    End Sub
+
     ''' <summary>Adds n points to the top (PLAYER1) or bottom player.</summary>
     Protected Sub Score(top As Boolean, Optional n As Integer = 1)
         For i = 1 To n
