@@ -72,7 +72,7 @@ Public Class MatchTests
 
     ''' <summary>Ticks the Tie Break box as a click does.</summary>
     Private Function TickTieBreak(ParamArray answers() As DialogResult) As List(Of String)
-        Return Confirm(Sub() Main.chkTieBreak.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main.chkTieBreak, {EventArgs.Empty}), answers)
+        Return Confirm(Sub() Raise(Main.chkTieBreak, "OnClick", EventArgs.Empty), answers)
     End Function
 
     <Fact>
