@@ -79,11 +79,14 @@ Partial Public Class frmCombination
         sr.Close()
 
 
-        ' A first line of "Sort" marks the list for sorting and is replaced by the prompt instead
-        ' of being kept as a name. The name file must hold at least one line, or Item(0) throws.
+        ' A first line of "Sort" marks the list for sorting: it is dropped, the names are sorted
+        ' and the prompt goes in front of them. The name file must hold at least one line, or
+        ' Item(0) throws.
         If Me.CmbNo01.Items.Item(0) = "Sort" Then
+            Me.CmbNo01.Items.RemoveAt(0)
             Me.CmbNo01.Sorted = True
-            Me.CmbNo01.Items.Item(0) = "参加者を選んで下さい。"
+            Me.CmbNo01.Sorted = False
+            Me.CmbNo01.Items.Insert(0, "参加者を選んで下さい。")
         Else
             Me.CmbNo01.Items.Insert(0, "参加者を選んで下さい。")
         End If

@@ -324,16 +324,13 @@ Partial Public Class frmCombination
         ElseIf cmbH09.BackColor <> SystemColors.Window Then
             cmbH09.BackColor = SystemColors.Window
             cmbV09.BackColor = SystemColors.Window
-            ' On the last row, ScoreSet_Clear runs only when M10_A already held text. When the
-            ' result is written here, the score set is left as it is.
             If M10_A.Text.Length = 0 Then
                 M10_A.Text = c1
                 M10_B.Text = c2
-            Else
-                If SemiAuto = True Then
-                    ScoreSet_Clear(False)
-                    btnSet.Enabled = True
-                End If
+            End If
+            If SemiAuto = True Then
+                ScoreSet_Clear(False)
+                btnSet.Enabled = True
             End If
             ' Row 09 has no next row, so the round always ends here whatever the count is.
             Ldoubles(0, 0) = 0

@@ -401,8 +401,8 @@ Partial Public Class frmMain
             pts(1) = CByte(Points2.Text)
 
             ' A positive btn picks player 1 and a negative one picks player 2. With btn 0, the
-            ' rdoSUB_T and rdoSUB_B selection decides.
-            If rdoSUB_T.Checked Or btn > 0 Then
+            ' rdoSUB_T and rdoSUB_B selection decides. A score of 0 is left as it is.
+            If (rdoSUB_T.Checked Or btn > 0) AndAlso pts(0) > 0 Then
                 pts(0) -= 1
 
                 Select Case pts(0)
@@ -441,7 +441,7 @@ Partial Public Class frmMain
                 ' Called with the scores after the undo, so the serve marker follows the new total.
                 Call TieReplaceServer(pts(0), pts(1))
 
-            ElseIf rdoSUB_B.Checked Or btn < 0 Then
+            ElseIf (rdoSUB_B.Checked Or btn < 0) AndAlso pts(1) > 0 Then
                 pts(1) -= 1
 
                 Select Case pts(1)

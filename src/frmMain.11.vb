@@ -401,12 +401,12 @@ Public Class ContinuationTime 'エンター時間の継続を作る
     ''' The date part is always today. Only the time of day in tm differs between values.
     ''' </summary>
     Sub patch(ByVal tm As String)
-        cTime = DateTime.Parse(DateTime.Now.ToLongDateString + tm)
+        cTime = DateTime.Parse(DateTime.Now.ToLongDateString + " " + tm)
     End Sub
 
     Sub Reset()
         ' Sets the time to midnight today.
-        cTime = DateTime.Parse(DateTime.Now.ToLongDateString + "0:0:0")
+        cTime = DateTime.Parse(DateTime.Now.ToLongDateString + " 0:0:0")
     End Sub
 
 End Class

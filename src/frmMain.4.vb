@@ -430,6 +430,7 @@ skip:
                 ToolMenuItem.Enabled = True
             End If
         End If
+        frmRtn.Dispose()
         PictureBox5.Refresh()
         btnSTART.Focus()
 

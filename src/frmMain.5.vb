@@ -178,10 +178,9 @@ Partial Public Class frmMain
         CoinToss(0) = False
         CoinToss(1) = False    '####2012/02/05' 
         '#### <NEW> ログの作成 2013/04/28 [+H]#####################
-        If FileMode < 2 Then
+        ' The log is started again from its header only while no point has been logged.
+        If FileMode < 2 AndAlso ListBox1.FindString("+ ") = ListBox.NoMatches Then
             If chk2UP.Checked Then sgc = "1"
-            ' Rebuilding the log here clears any entries already recorded, so a change of options
-            ' starts the log again from its header.
             ListBox1.Items.Clear() '一連のデータをリストボックスへ出力
             ListBox1.Items.Add(Me.Text)
             ListBox1.Items.Add(PLAYER1.Text)

@@ -315,8 +315,8 @@ Partial Public Class frmMain
                             Points2.BackColor = SystemColors.Window
                         End If
                     Else
-                        If PLAYER2.BackColor = SystemColors.GradientActiveCaption Then
-                            Points2.BackColor = SystemColors.GradientActiveCaption
+                        If PLAYER2.BackColor <> SystemColors.Window Then
+                            Points2.BackColor = PLAYER2.BackColor
                         Else
                             Points2.BackColor = SystemColors.Window
                         End If

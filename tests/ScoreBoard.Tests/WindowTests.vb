@@ -38,6 +38,17 @@ Public Class WindowTests
                 Assert.Equal(2, CInt(Main.FirstSrvr))
             End Sub)
         Assert.Equal("ゲームの開始と同時にスタートボタンをクリックして下さい。", Status)
+
+        ' STOP before the clock moves opens Tools again; the points already logged stay.
+        Click(Main.btnSTART)
+        Score(True)
+        Click(Main.btnSTART)
+        Assert.True(Run(Function() Main.ToolMenuItem.Enabled))
+        r = Begin(Sub() Main.オプションToolStripMenuItem.PerformClick())
+        d = WaitForm(Of ScoreBoard.frmSub)()
+        Run(Sub() d.Button1.PerformClick())
+        [End](r)
+        Assert.Contains(Log, Function(l) l.EndsWith(" P-1"))
     End Sub
 
     <Fact>
@@ -130,6 +141,52 @@ Public Class WindowTests
         Finally
             ' A coloured pairing makes closing ask first; clear it so a failure cannot hang the cleanup.
             Run(Sub() If Not m.IsDisposed Then m.Pair01.BackColor = SystemColors.Window)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MatchupSortsAMarkedNameListBelowThePrompt()
+        File.WriteAllLines(NameList, {"Sort", "Eve", "Ann", "Cid"}, Encoding.Default)
+        Run(Sub() Main.マッチアップToolStripMenuItem.PerformClick())
+        Dim m = WaitForm(Of ScoreBoard.frmCombination)()
+        Assert.Equal({"参加者を選んで下さい。", "Ann", "Cid", "Eve"}, Run(Function() Slot(m, 1).Items.Cast(Of String)().ToArray()))
+    End Sub
+
+    <Fact>
+    Public Sub SemiAutoLeagueRoundEndsOnTheLastRow()
+        File.WriteAllLines(NameList, names, Encoding.Default)
+        Run(Sub() Main.マッチアップToolStripMenuItem.PerformClick())
+        Dim m = WaitForm(Of ScoreBoard.frmCombination)()
+        Try
+            Run(Sub()
+                    m.chkLeague.Checked = True
+                    m.NumericUpDown4.Value = 9
+                End Sub)
+            Assert.StartsWith("　半手動にて組合せ作業を行います。", Confirm(Sub() m.btnSet.PerformClick()).Single())
+            For i = 1 To 8
+                Click(m.btnNext)
+            Next
+            ' The last row's box is emptied for the board's set count, taken by NEXT after the first set.
+            Run(Sub()
+                    Assert.Equal("HOME S-9", m.cmbH09.Text)
+                    m.M10_A.Text = ""
+                    m.M10_B.Text = ""
+                End Sub)
+            StartMatch(games:=4)
+            For g = 1 To 4
+                Score(True, 3)
+                Confirm(Sub() Main.btnADD_T.PerformClick())
+            Next
+            Score(True)
+            Run(Sub() Main.rdoSUB_T.PerformClick()) ' a shaded score box lets NEXT take the set count
+            Click(m.btnNext)
+            Run(Sub()
+                    Assert.Equal({"", ""}, {m.M2_A.Text, m.M9_A.Text})
+                    Assert.True(m.btnSet.Enabled)
+                    Assert.False(m.btnNext.Enabled)
+                End Sub)
+        Finally
+            Run(Sub() If Not m.IsDisposed Then m.cmbH09.BackColor = SystemColors.Window)
         End Try
     End Sub
 
