@@ -86,10 +86,8 @@ Partial Public Class frmCombination
             Me.CmbNo01.Items.RemoveAt(0)
             Me.CmbNo01.Sorted = True
             Me.CmbNo01.Sorted = False
-            Me.CmbNo01.Items.Insert(0, "参加者を選んで下さい。")
-        Else
-            Me.CmbNo01.Items.Insert(0, "参加者を選んで下さい。")
         End If
+        Me.CmbNo01.Items.Insert(0, "参加者を選んで下さい。")
         ' The prompt is not counted: 12 names give 13 items and MaxNumber 12, capped at 20 below.
         MaxNumber = Me.CmbNo01.Items.Count - 1
 
