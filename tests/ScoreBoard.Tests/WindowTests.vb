@@ -18,6 +18,13 @@ Public Class WindowTests
         Return CType(m.Controls.Find("CmbNo" & i.ToString("00"), False).Single(), ComboBox)
     End Function
 
+    ''' <summary>Writes the name file and opens Tools &gt; マッチアップ.</summary>
+    Private Function OpenMatchup(lines As String()) As ScoreBoard.frmCombination
+        File.WriteAllLines(NameList, lines, Encoding.Default)
+        Run(Sub() Main.マッチアップToolStripMenuItem.PerformClick())
+        Return WaitForm(Of ScoreBoard.frmCombination)()
+    End Function
+
     <Fact>
     Public Sub OptionsAreRefusedBeforeRegistrationAndThenMoveTheServe()
         Assert.Equal("この作業はプレイヤーの登録後でなければ選択できません。", Confirm(Sub() Main.オプションToolStripMenuItem.PerformClick()).Single())
@@ -100,9 +107,7 @@ Public Class WindowTests
         Assert.StartsWith("　メンバー登録ファイル -namelist- が見当たりません", Confirm(Sub() Main.マッチアップToolStripMenuItem.PerformClick()).Single())
         Assert.Empty(Run(Function() Application.OpenForms.OfType(Of ScoreBoard.frmCombination)().ToList()))
 
-        File.WriteAllLines(NameList, names, Encoding.Default)
-        Run(Sub() Main.マッチアップToolStripMenuItem.PerformClick())
-        Dim m = WaitForm(Of ScoreBoard.frmCombination)()
+        Dim m = OpenMatchup(names)
         Try
             Run(Sub()
                     Assert.False(Main.マッチアップToolStripMenuItem.Enabled)
@@ -146,17 +151,13 @@ Public Class WindowTests
 
     <Fact>
     Public Sub MatchupSortsAMarkedNameListBelowThePrompt()
-        File.WriteAllLines(NameList, {"Sort", "Eve", "Ann", "Cid"}, Encoding.Default)
-        Run(Sub() Main.マッチアップToolStripMenuItem.PerformClick())
-        Dim m = WaitForm(Of ScoreBoard.frmCombination)()
+        Dim m = OpenMatchup({"Sort", "Eve", "Ann", "Cid"})
         Assert.Equal({"参加者を選んで下さい。", "Ann", "Cid", "Eve"}, Run(Function() Slot(m, 1).Items.Cast(Of String)().ToArray()))
     End Sub
 
     <Fact>
     Public Sub SemiAutoLeagueRoundEndsOnTheLastRow()
-        File.WriteAllLines(NameList, names, Encoding.Default)
-        Run(Sub() Main.マッチアップToolStripMenuItem.PerformClick())
-        Dim m = WaitForm(Of ScoreBoard.frmCombination)()
+        Dim m = OpenMatchup(names)
         Try
             Run(Sub()
                     m.chkLeague.Checked = True
@@ -192,9 +193,7 @@ Public Class WindowTests
 
     <Fact>
     Public Sub MatchupDoublesNeedsFiveAndPutsThePairsOnTheBoard()
-        File.WriteAllLines(NameList, names, Encoding.Default)
-        Run(Sub() Main.マッチアップToolStripMenuItem.PerformClick())
-        Dim m = WaitForm(Of ScoreBoard.frmCombination)()
+        Dim m = OpenMatchup(names)
         Try
             Run(Sub()
                     ' The first pick closes slot 2 again under Mono (see above); picking another
