@@ -133,13 +133,13 @@ Partial Public Class frmCombination
 
         ' Full-width names get a smaller mincho face at 36 pt. Other names get Times New Roman at
         ' 42 pt.
-        If garviza.IsZenkaku(frmMain.PLAYER1.Text) Then
+        If frmEntry.IsZenkaku(frmMain.PLAYER1.Text) Then
             frmMain.PLAYER1.Font = New Font("HG明朝B", 36, FontStyle.Regular)
         Else
             frmMain.PLAYER1.Font = New Font("Times New Roman", 42, FontStyle.Regular)
         End If
 
-        If garviza.IsZenkaku(frmMain.PLAYER2.Text) Then
+        If frmEntry.IsZenkaku(frmMain.PLAYER2.Text) Then
             frmMain.PLAYER2.Font = New Font("HG明朝B", 36, FontStyle.Regular)
         Else
             frmMain.PLAYER2.Font = New Font("Times New Roman", 42, FontStyle.Regular)

@@ -236,8 +236,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub エントリーToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles エントリーToolStripMenuItem.Click
-        Dim garviza As garviza = New garviza()
-        garviza.ShowDialog()
+        Dim entry As frmEntry = New frmEntry()
+        entry.ShowDialog()
     End Sub
 
 

@@ -333,9 +333,9 @@ skip:
     End Function
 
     Private Sub PlayerText_SetFont()
-        ' A name for which garviza.IsZenkaku is True uses HG明朝B. Titles containing DOUBLE (with or
+        ' A name for which frmEntry.IsZenkaku is True uses HG明朝B. Titles containing DOUBLE (with or
         ' without S) or the katakana forms get a size 6 points smaller than singles.
-        Dim P1 As Boolean = garviza.IsZenkaku(PLAYER1.Text), P2 As Boolean = garviza.IsZenkaku(PLAYER2.Text)
+        Dim P1 As Boolean = frmEntry.IsZenkaku(PLAYER1.Text), P2 As Boolean = frmEntry.IsZenkaku(PLAYER2.Text)
         If P1 Then
             If Me.Text.Contains("DOUBLE") Or Me.Text.Contains("Double") Or Me.Text.Contains("double") Or Me.Text.Contains("ダブル") Or Me.Text.Contains("ﾀﾞﾌﾞﾙ") Then
                 PLAYER1.Font = New System.Drawing.Font("HG明朝B", 36.0!, Drawing.FontStyle.Regular)

@@ -61,7 +61,7 @@ Public Class WindowTests
     <Fact>
     Public Sub EntryInsertsRefusesDuplicatesAndDeletes()
         Dim r = Begin(Sub() Main.エントリーToolStripMenuItem.PerformClick())
-        Dim g = WaitForm(Of ScoreBoard.garviza)()
+        Dim g = WaitForm(Of ScoreBoard.frmEntry)()
         For Each name In {"Alpha", "Beta"}
             Assert.Equal({"プレイヤーの編集作業を続けますか？"}, Confirm(Sub()
                                                                g.ComboBox1.Text = name
@@ -89,7 +89,7 @@ Public Class WindowTests
     Public Sub EntryListsTheFileAndDropsItWithTheLastName()
         File.WriteAllLines(NameList, {"Alpha"}, Encoding.Default)
         Dim r = Begin(Sub() Main.エントリーToolStripMenuItem.PerformClick())
-        Dim g = WaitForm(Of ScoreBoard.garviza)()
+        Dim g = WaitForm(Of ScoreBoard.frmEntry)()
         Assert.Equal({"Alpha"}, Run(Function() g.ComboBox1.Items.Cast(Of String)().ToArray()))
         Run(Sub() g.Button2.PerformClick()) ' DELETE with no name does nothing and asks nothing
         Confirm(Sub()

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class garviza
+Partial Class frmEntry
     Inherits System.Windows.Forms.Form
 
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
@@ -54,7 +54,7 @@ Partial Class garviza
         Me.Button2.Text = "DELETE"
         Me.Button2.UseVisualStyleBackColor = True
         '
-        'garviza
+        'frmEntry
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -64,7 +64,7 @@ Partial Class garviza
         Me.Controls.Add(Me.ComboBox1)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "garviza"
+        Me.Name = "frmEntry"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "PLAYER'S NAME ENTRY"
         Me.ResumeLayout(False)

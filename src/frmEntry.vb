@@ -1,11 +1,11 @@
-Public Class garviza
+Public Class frmEntry
     ' ファイル
     Private namelistpath() As String = {".\Registfile\namelist.txt", _
                                         ".\Registfile\male.txt", _
                                         ".\Registfile\female.txt"}
 
     ' ロード
-    Private Sub garviza_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmEntry_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = "エントリー"
         Me.ComboBox1.Text = ""
 
