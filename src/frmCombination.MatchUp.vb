@@ -8,7 +8,7 @@ Partial Public Class frmCombination
     ''' Fills the matchup controls for the chosen mode, then runs the past-matchup check. League
     ''' mode writes slot names into the combo boxes; singles and doubles write into the Pair labels.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMatch.Click
+    Private Sub btnMatch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMatch.Click
 
         Dim index As Integer = 0
 

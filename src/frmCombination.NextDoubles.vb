@@ -33,7 +33,7 @@ Partial Public Class frmCombination
                 frmMain.PLAYER1.Text = MemberName(0).Remove(MemberName(0).IndexOf("("), MemberName(0).IndexOf(")") + 2 - MemberName(0).IndexOf("("))
                 frmMain.PLAYER2.Text = MemberName(1).Remove(MemberName(1).IndexOf("("), MemberName(1).IndexOf(")") + 2 - MemberName(1).IndexOf("("))
                 SetMainForm()
-                ' Set only when names were sent to frmMain; Button3_Click reads it before bringing
+                ' Set only when names were sent to frmMain; btnNext_Click reads it before bringing
                 ' frmMain forward.
                 NoSkipMatch = True
             End If
@@ -194,7 +194,7 @@ Partial Public Class frmCombination
 
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNext.Click
+    Private Sub btnNext_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNext.Click
         Dim tempSetCount1 As String = frmMain.SetCount1.Text
         Dim tempSetCount2 As String = frmMain.SetCount2.Text
         ' The counts are read before goNextCheck runs, so the values passed on are the ones shown
@@ -232,7 +232,7 @@ Partial Public Class frmCombination
 
     End Sub
 
-    Private Sub CheckBox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSingles.CheckedChanged
+    Private Sub chkSingles_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSingles.CheckedChanged
         Dim idx As Integer
         Dim ThisFlag As Boolean
         Dim NoFlag As Boolean = False
@@ -397,7 +397,7 @@ Partial Public Class frmCombination
                 Else
                     ' A slot is enabled only when the previous slot's label is on. The loop stops
                     ' at the first slot with no selection (SelectedIndex 0 or -1) after enabling
-                    ' it, matching the one-blank-slot rule in CheckBox_CheckedChanged.
+                    ' it, matching the one-blank-slot rule in chkSingles_CheckedChanged.
                     If Add_Label(index - 1).Enabled Then
                         Add_ComboBox(index).Enabled = True
                     End If
@@ -497,7 +497,7 @@ Partial Public Class frmCombination
             Lsingles(1, 1) = 0
             LeagueCount = 0
             ' The title is rebuilt from scratch, so the "Doubles"/"Singles(Fix)" Replace in
-            ' CheckBox_CheckedChanged finds its text. CStr of a Date at midnight yields the date
+            ' chkSingles_CheckedChanged finds its text. CStr of a Date at midnight yields the date
             ' alone, in the current culture's format.
             Me.Text = CStr(todaynow.Date) & " Teams Match"
             ' The group list is read only while cmbHgroup is empty, so Group.txt is loaded once

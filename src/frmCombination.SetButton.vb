@@ -37,7 +37,7 @@ Partial Public Class frmCombination
 
 
     '組合せSET確定
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSet.Click
+    Private Sub btnSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSet.Click
 
         Dim i As Integer
         Dim h(1) As Integer

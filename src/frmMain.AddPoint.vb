@@ -56,7 +56,7 @@ Partial Public Class frmMain
             If (Points(0) + Points(1)) Mod 6 Then
                 Tie_Server(Points(0), Points(1))
             Else
-                Tie_EndChang(Points(0), Points(1))
+                Tie_EndChange(Points(0), Points(1))
             End If
             Me.PB_REFRESH()
 
@@ -305,11 +305,11 @@ Partial Public Class frmMain
             End If
 
             ' Same end-change rule as the top side: totals that are multiples of 6 call
-            ' Tie_EndChang.
+            ' Tie_EndChange.
             If (Points(0) + Points(1)) Mod 6 Then
                 Tie_Server(Points(0), Points(1))
             Else
-                Tie_EndChang(Points(0), Points(1))
+                Tie_EndChange(Points(0), Points(1))
             End If
             Me.PB_REFRESH()
 
@@ -493,7 +493,7 @@ Partial Public Class frmMain
         ByVal c1 As SByte, _
         ByVal c2 As SByte) As String
 
-        Dim Message As String = ""
+        Dim Message1 As String = ""
         Dim Message2 As String = ""
         Dim Message3 As String = ""
         Dim Name1 As String = ""
@@ -563,24 +563,24 @@ Partial Public Class frmMain
         Select Case wonby
             Case 1
                 If kind.Contains("Game and Set") Then
-                    Message = kind & " won by " & Name1 & ", Game count " & Message2
+                    Message1 = kind & " won by " & Name1 & ", Game count " & Message2
                 ElseIf kind.Contains("Game set and Match") Then
                     ' Only the match summary uses "Set count"; the other kinds use "Game count".
-                    Message = kind & " won by " & Name1 & ", Set count " & Message2
+                    Message1 = kind & " won by " & Name1 & ", Set count " & Message2
                 Else
-                    Message = kind & " won by " & Name1 & ", Game count " & Message2 & Message3
+                    Message1 = kind & " won by " & Name1 & ", Game count " & Message2 & Message3
                 End If
             Case 2
                 If kind.Contains("Game and Set") Then
-                    Message = kind & " won by " & Name2 & ", Game count " & Message2
+                    Message1 = kind & " won by " & Name2 & ", Game count " & Message2
                 ElseIf kind.Contains("Game set and Match") Then
-                    Message = kind & " won by " & Name2 & ", Set count " & Message2
+                    Message1 = kind & " won by " & Name2 & ", Set count " & Message2
                 Else
-                    Message = kind & " won by " & Name2 & ", Game count " & Message2 & Message3
+                    Message1 = kind & " won by " & Name2 & ", Game count " & Message2 & Message3
                 End If
         End Select
 
-        Make_Status = Message
+        Make_Status = Message1
 
     End Function
     ''' <summary>

@@ -35,7 +35,7 @@ Partial Public Class frmMain
         Time.Text = systemTime.ToShortTimeString     '現在の時間を表示
 
         If FileMode = 2 Then
-            InportFileDisp()
+            ImportFileDisp()
         ElseIf stopWatch.IsRunning Then
             '9時間59分59秒で計算はストップしてしまう
             If endChangeTimeParts(0) = "0" AndAlso endChangeTimeParts(1) = "00" AndAlso endChangeTimeParts(2) = "00" Then   'スタート直後
@@ -334,7 +334,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub btnSTART_Click(sender As Object, e As EventArgs) Handles btnSTART.Click
         Dim ChangeEndInfo As SByte()
-        Dim VolumnFailCount1 As SByte '//2013.02/26 追加
+        Dim SetGameTotal As SByte '//2013.02/26 追加
 
         ReDim ChangeEndInfo(1)  'ゲーム数の保存用
         ' Empty game labels mean 0-0. Otherwise both labels must hold whole numbers: CByte throws
@@ -388,7 +388,7 @@ Partial Public Class frmMain
                         btnTime2.Visible = True
                         btnCode2.Visible = True
                     Else
-                        InportFileDisp()
+                        ImportFileDisp()
                         ' In import mode each tick advances the display; NumericUpDown2 at 5 gives
                         ' 500 ms per tick.
                         Timer1.Interval = Convert.ToInt32(System.Decimal.Multiply(NumericUpDown2.Value, 100))
@@ -441,23 +441,23 @@ Partial Public Class frmMain
                     End Select
                     Message.BackColor = SystemColors.Control
                     Message.ForeColor = SystemColors.ControlText
-                    VolumnFailCount1 = ChangeEndInfo(0) + ChangeEndInfo(1)
+                    SetGameTotal = ChangeEndInfo(0) + ChangeEndInfo(1)
                     ' Mod 2 inside an If tests for odd. A 2-1 score (3) shows nothing, while 1-1
                     ' (2) announces the change, since the next game makes the total odd.
-                    If VolumnFailCount1 Mod 2 Then
+                    If SetGameTotal Mod 2 Then
                         Message.Text = ""
                     Else
                         Message.Text = "次のゲームの後、エンド・チェンジです。"
                     End If
 
                     '2014_01_23追加
-                    Dim GameCount_0718 As Integer
-                    GameCount_0718 = GameCount_Calculator()
+                    Dim MatchGameCount As Integer
+                    MatchGameCount = GameCount_Calculator()
                     If NewBall > 0 Then
 
                         ' Example with NewBall 7 and both offsets 0: (g + 1 - 7) Mod 9 is 0 at g =
                         ' 6, 15, 24, and so on.
-                        If (GameCount_0718 + 1 - OffsetGameCount - ReStartGameCount - NewBall) Mod (NewBall + 2) = 0 Then
+                        If (MatchGameCount + 1 - OffsetGameCount - ReStartGameCount - NewBall) Mod (NewBall + 2) = 0 Then
                             Message.Text &= "（次のゲーム間でニューボールに交換します）"
                         End If
                     End If

@@ -13,7 +13,7 @@ Partial Public Class frmMain
     ''' </summary>
     ''' <param name="g1"></param>
     ''' <param name="g2"></param>
-    Private Sub Set_Break_Service_Coat(ByVal g1 As SByte, ByVal g2 As SByte)
+    Private Sub Set_Break_Service_Court(ByVal g1 As SByte, ByVal g2 As SByte)
 
         ' Runs once a set has been won; g1 and g2 are that set's final game counts. The side with
         ' more games takes the set, and any other result is credited to side 2.
@@ -236,7 +236,7 @@ Partial Public Class frmMain
     ''' </summary>
     ''' <param name="g1"></param>
     ''' <param name="g2"></param>
-    Private Sub Game_Break_Service_Coat(ByVal g1 As SByte, ByVal g2 As SByte)
+    Private Sub Game_Break_Service_Court(ByVal g1 As SByte, ByVal g2 As SByte)
 
         ' Runs after a game that did not end the set; g1 and g2 include that game. An odd total
         ' changes ends now, an even total announces the change after the next game.
@@ -303,16 +303,15 @@ Partial Public Class frmMain
             End If
         End If
 
-        ' This GameC is local and hides the field of the same name that INCREMENT reads.
-        Dim GameC, OldGameC As Integer
+        Dim TotalGames, OldGameC As Integer
 
-        GameC = GameCount_Calculator()
+        TotalGames = GameCount_Calculator()
 
         If NewBall > 0 Then
             ' The +1 looks one game ahead, so this notice comes a game before CheckTotalGameCount
             ' shows its label. Games before a restart and those added to OffsetGameCount are left
             ' out.
-            OldGameC = GameC + 1 - OffsetGameCount - ReStartGameCount
+            OldGameC = TotalGames + 1 - OffsetGameCount - ReStartGameCount
             ' The first change falls after NewBall games, then every NewBall+2. With NewBall 7,
             ' OldGameC 7, 16 and 25 match.
             If (OldGameC - NewBall) Mod (NewBall + 2) = 0 Then
@@ -486,7 +485,7 @@ Partial Public Class frmMain
                 If restart = True Then
                     ReStartGameCount = cnt
                 Else
-                    ' Same schedule as in Game_Break_Service_Coat without the look-ahead: with
+                    ' Same schedule as in Game_Break_Service_Court without the look-ahead: with
                     ' NewBall 7, totals 7, 16 and 25 give 0. Below NewBall the difference is
                     ' negative and VB Mod keeps the sign, so it cannot reach 0 there.
                     NB_Pstn = (cnt - OffsetGameCount - ReStartGameCount - NewBall) Mod (NewBall + 2)
@@ -525,15 +524,14 @@ Partial Public Class frmMain
     Private Sub INCREMENT(ByVal side As String)
         ' Adds a game for "TOP" or "BTM" and decides whether it ends the set, asking for
         ' confirmation while FileMode is below 2. Cancel takes the game back and logs "CANCEL".
-        Dim GC, side_of As Byte
+        Dim side_of As Byte
         Dim check As Boolean 'チェックスコアー存在フラグ
-        Dim Coat As Byte     '混み設定
+        Dim WinGames As Byte    '混み設定
         Dim Game(1) As SByte
         Dim tie_mode As Boolean = True
 
         ' GameC is the number of games that wins a set.
-        GC = GameC
-        Coat = GC
+        WinGames = GameC
         tie_mode = TieBreak
 
         ' Before the first game of a set the boxes are empty; start them at 0 so CByte works.
@@ -599,7 +597,7 @@ Partial Public Class frmMain
 
         If TieBreak = True Then
             ' A tiebreak decides the set by itself, so one game and a one-game lead are enough.
-            Coat = 1
+            WinGames = 1
             If ((Math.Abs(Game(0) - Game(1))) > 0) Then
                 check = True
             Else
@@ -623,8 +621,8 @@ Partial Public Class frmMain
             End If
         End If
 
-        ' The set ends once either side has at least Coat games and the lead check passed.
-        If ((Game(0) >= Coat) Or (Game(1) >= Coat)) And check Then
+        ' The set ends once either side has at least WinGames games and the lead check passed.
+        If ((Game(0) >= WinGames) Or (Game(1) >= WinGames)) And check Then
             '通常ポイント＋ゲーム ADDボタン選択
             'Set Break
             If FileMode < 2 Then
@@ -683,10 +681,10 @@ Partial Public Class frmMain
                     TimeRecord("!", "CANCEL")
                     Exit Sub
                 Else
-                    Set_Break_Service_Coat(Game(0), Game(1))
+                    Set_Break_Service_Court(Game(0), Game(1))
                 End If
             Else
-                Set_Break_Service_Coat(Game(0), Game(1))
+                Set_Break_Service_Court(Game(0), Game(1))
             End If
 
         Else
@@ -740,7 +738,7 @@ Partial Public Class frmMain
                         End If
                     End If
 
-                    Game_Break_Service_Coat(Game(0), Game(1))
+                    Game_Break_Service_Court(Game(0), Game(1))
                 End If
             Else
 
@@ -750,7 +748,7 @@ Partial Public Class frmMain
                     End If
                 End If
 
-                Game_Break_Service_Coat(Game(0), Game(1))
+                Game_Break_Service_Court(Game(0), Game(1))
             End If
         End If
 

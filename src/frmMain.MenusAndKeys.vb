@@ -506,9 +506,9 @@ Partial Public Class frmMain
 
     '-------------------------------------------------
     '＜入力ファイルの内容を画面に表示する＞
-    '＜Sub InportFileDisp>
+    '＜Sub ImportFileDisp>
     '-------------------------------------------------
-    Private Sub InportFileDisp()
+    Private Sub ImportFileDisp()
         ' Replays one log line per call, reading ListBox1 at index TimeCount. Header lines and "*"
         ' lines match no branch and are only stepped over. Nothing happens once TimeCount reaches
         ' the item count.

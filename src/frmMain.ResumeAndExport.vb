@@ -11,7 +11,7 @@ Partial Public Class frmMain
         Dim mode As Windows.Forms.DialogResult
         Dim RecMode As Boolean = False
         Dim Shown As Boolean = False
-        Dim Recoed As Boolean = False
+        Dim Recorded As Boolean = False
         mode = MessageBox.Show("読み込んだデータは試合が終了しておりません。" + vbCrLf + _
             "レコード(エクスポート)モードへ移行して記録を継続しますか？" + vbCrLf + vbCrLf + _
             " はい　: レコード・・・(保存場所はディスクトップに固定)" + vbCrLf + _
@@ -26,7 +26,7 @@ Partial Public Class frmMain
 
             Case Windows.Forms.DialogResult.Cancel
                 preImport()
-                GoStting()
+                GoSetting()
                 Return False
 
             Case Windows.Forms.DialogResult.Yes
@@ -283,7 +283,7 @@ skip:
                 GoExport(True)
 
                 If TimeD.Text = "00:00:00" Then pClock.Reset() Else pClock.patch(TimeD.Text)
-                Recoed = True
+                Recorded = True
                 Call PlayerText_SetFont()
                 ' Both counts are read only when the new-ball field is non-zero and the line is
                 ' long enough; otherwise they are 0.
@@ -329,7 +329,7 @@ skip:
                 End If
 
         End Select
-        Return Recoed
+        Return Recorded
     End Function
 
     Private Sub PlayerText_SetFont()
@@ -384,7 +384,7 @@ skip:
             Case Windows.Forms.DialogResult.Yes
                 afterImport()
             Case Windows.Forms.DialogResult.No
-                GoStting()
+                GoSetting()
             Case Else
         End Select
     End Sub

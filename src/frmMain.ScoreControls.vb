@@ -178,7 +178,7 @@ Partial Public Class frmMain
                     KeyPreview = True
                 Else
                     TimeCount = 0
-                    Call InportFileDisp()
+                    Call ImportFileDisp()
                     ' Each replay step lasts NumericUpDown2 tenths of a second, so 30 gives 3000
                     ' ms. The value is not reset in this mode, so the value already set is used.
                     Timer1.Interval = NumericUpDown2.Value * 100
@@ -491,7 +491,7 @@ Partial Public Class frmMain
                 ServePstn = 3
         End Select
     End Sub
-    Private Sub Tie_EndChang(ByVal p1 As SByte, ByVal p2 As SByte)
+    Private Sub Tie_EndChange(ByVal p1 As SByte, ByVal p2 As SByte)
         ' At a tie-break end change ServePstn steps 1, 2, 3, 4 and back to 1. It swaps the server
         ' only when leaving 1 or 3, the opposite order to Tie_Server, and pTieBreak(1) again holds
         ' the new server.

@@ -182,7 +182,7 @@ Partial Public Class frmMain
             If TimeD.Text <> "00:00:00" Then
                 If MessageBox.Show("　この作業を選択した場合は、「ツール」メニューの「プレイヤー」" & vbCrLf & "　を再設定してください。" & vbCrLf & vbCrLf & _
                                    "スコアリングを一度始めた後でも新たな条件設定が可能になります。" & vbCrLf & "※但し、今までの試合経過のデータは全てクリアされてしまいます。", "注　意", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Cancel Then Exit Sub
-                GoStting()
+                GoSetting()
                 インポートToolStripMenuItem.Enabled = True
 
                 ' Export is re-enabled only when LicenseKey is 1.

@@ -358,7 +358,7 @@ InfoErr:
                 "再度、各種設定を行ってください。(△の中の青丸が消えます)", _
                 "注　意", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
-            Call GoStting()
+            Call GoSetting()
         End If
         If End_Time.BackColor <> SystemColors.Control Then
             End_Time.BackColor = SystemColors.Control
@@ -375,11 +375,11 @@ flerr:
         "　　　　    が含まれていない等" & vbCrLf & vbCrLf & _
         "       インポート作業を中止します。", _
         "注意", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-        Call GoStting()
+        Call GoSetting()
         btnSTART.Focus()
     End Sub
 
-    Private Sub GoStting()
+    Private Sub GoSetting()
         pClock.Reset()
         Call Text_Clear(True)
         Label2.ForeColor = SystemColors.ControlText
