@@ -54,13 +54,9 @@ Partial Public Class frmCombination
         ' checked below.
         Dim IDStr() As String = {".\Registfile\namelist.txt", ".\Registfile\male.txt", ".\Registfile\female.txt", ".\Registfile\Dmatchlist.txt"}
         Dim aryTxtLine As String                  '1行ずつ読み込む際の一時記憶域
-        Dim Usernamerm(15) As String              '登録されている選手の名前
-        Dim txtData() As String
-        Dim GetData() As String
         Dim sr As System.IO.StreamReader
         Dim StartNo As Integer 'コンボボックスの開始番号
         Dim SN As Integer
-        Dim False_check As Integer
 
         '1つ目のコンボボックスに選手名をセット
         If frmMain.LicenseKey = 0 Then
@@ -155,14 +151,7 @@ Partial Public Class frmCombination
 #Region "コンボボックス選択動作"
     Private Overloads Sub Player_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbNo01.TextChanged, CmbNo01.SelectedIndexChanged
         Dim ThisIndex As Integer = 0
-        Dim cActiveControl
         Dim cControl
-        Dim aryTxtLine As String  '読み込み行番号
-        Dim TxtData() As String   '読み込むデータ
-        Dim GetData() As String   '区切り記号で分けたデータ
-        Dim sr As System.IO.StreamReader 'ファイル読み込み関連
-        Dim InNo As Integer 'コンボボックスのtab番号
-        Dim Loop1 As Integer 'ループカウント用
 
         '選択したコンボボックスのタブ番号を取得
         Dim ThisTab As Integer = sender.Tabindex

@@ -146,7 +146,7 @@ Public Class frmEntry
 
         '文字列のLength（半角を1、全角を2）とバイト数が異なっていれば，
         '全角を含んでいる
-        If CType(Len(Value), Integer) <> intCnt Then
+        If Len(Value) <> intCnt Then
             Return True
         Else
             Return False

@@ -1,5 +1,4 @@
 Imports System.Threading
-Imports ScoreDataBase
 Imports System.IO
 Imports System.Runtime.InteropServices
 Imports System.Management 'ハードウエアＯＳ名称情報を取得する名前空間

@@ -75,16 +75,16 @@ Partial Public Class frmMain
                 set_c = CSByte(SetCount1.Text) + CSByte(SetCount2.Text)
             End If
 
-            Dim cb As Boolean = CBool(g1 Mod GameC = 0)
+            Dim cb As Boolean = g1 Mod GameC = 0
             ' chk2UP is either checked or not, so at most one side of the Xor can hold and it acts
             ' as Or. g1 must be GameC - 1 without 2UP, or GameC with it.
-            Dim cb2 As Boolean = CBool(chk2UP.Checked = False AndAlso g1 = GameC - 1) Xor _
-                                  CBool(chk2UP.Checked AndAlso g1 = GameC)
+            Dim cb2 As Boolean = (chk2UP.Checked = False AndAlso g1 = GameC - 1) Xor _
+                                  (chk2UP.Checked AndAlso g1 = GameC)
 
             ' AndAlso binds tighter than OrElse, so this reads as (cb Or cb2) AndAlso g2 is a
             ' multiple of GameC, OrElse cb2 AndAlso g2 = GameC - 1. With GameC 6 and chk2UP off,
             ' 6-6 passes the Mod test and 5-5 passes through cb2.
-            If (cb Or cb2) AndAlso CBool(g2 Mod GameC = 0) OrElse _
+            If (cb Or cb2) AndAlso g2 Mod GameC = 0 OrElse _
                 (cb2 AndAlso g2 = GameC - 1) Then
 
                 Select Case SetC
@@ -376,7 +376,6 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub SUBTRACTION(Optional ByVal btn As SByte = Nothing)
         Dim pts(1) As SByte
-        Dim wr As String = ""
 
         ' EndChange is used as a number here. While an end change is running, an undo restarts its
         ' stopwatch from 00:00.

@@ -2,10 +2,6 @@ Imports System.Threading
 Imports System.Runtime.InteropServices
 Imports System.IO
 
-Imports ScoreBoard.Lib
-Imports ScoreBoard.Utility
-Imports ScoreBoardPlusDB.Database
-
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmMain
