@@ -11,14 +11,14 @@ Partial Public Class frmMain
         If GameCount2.Text = "" Then GameCount(1) = 0 Else GameCount(1) = CByte(GameCount2.Text)
 
         ' Point times are recorded only when FileMode is below 2.
-        If FileMode < 2 Then TimeRecord("+", "P-1")
+        If FileMode < acsInfo.IMPORT Then TimeRecord("+", "P-1")
 
         If Me.rdoSUB_N.Checked = False Then Me.rdoSUB_N.Checked = True
-        If FileMode = 2 Then If EndChange Then Me.Timer1.Interval = 100
+        If FileMode = acsInfo.IMPORT Then If EndChange Then Me.Timer1.Interval = 100
 
         ' The end-change stopwatch restarts from zero on every point, so it measures time since
         ' the last point. It is started again at the end of this method.
-        If FileMode < 2 Then
+        If FileMode < acsInfo.IMPORT Then
             ' EndChange is set to 2 on every point in FileMode below 2. In FileMode 2 a nonzero
             ' value only speeds the timer.
             EndChange = 2
@@ -123,7 +123,7 @@ Partial Public Class frmMain
                         End If
                     End If
 
-                    If Me.FileMode < 2 Then
+                    If Me.FileMode < acsInfo.IMPORT Then
                         If Me.Srvcolor = True Then
                             SetPointColor()
                         End If
@@ -142,11 +142,11 @@ Partial Public Class frmMain
                     ' now; a normal game shows nothing until deuce repeats.
                     If Me.Points2.Text = "40" Then
                         Select Case Me.Advtg
-                            Case 1
+                            Case advInfo.SEMI
                                 Me.Label13.ForeColor = SystemColors.ControlText
                                 Me.Label13.Text = "SEMI ADVANTAGE"
                                 Me.Label13.Visible = True
-                            Case 2
+                            Case advInfo.NOAD
                                 Me.Label13.ForeColor = System.Drawing.Color.Red
                                 Me.Label13.Text = "NO ADVANTAGE"
                                 Me.Label13.Visible = True
@@ -159,12 +159,12 @@ Partial Public Class frmMain
                     ' advantage, where the point at 40-40 wins the game. -1 is a semi-advantage
                     ' game that has already gone back to deuce, so any point at 40 wins.
                     Select Case Me.Advtg
-                        Case 0, 1
+                        Case advInfo.ADVN, advInfo.SEMI
                             ' With the other side on 40, this side takes AD. With the other side
                             ' on AD, the score goes back to deuce. With the other side below 40,
                             ' the game is won.
                             If Me.Points2.Text = "40" Then
-                                If Me.FileMode < 2 Then
+                                If Me.FileMode < acsInfo.IMPORT Then
                                     If Me.Srvcolor = True Then
                                         ' While this side holds AD, the other side's 40 is drawn
                                         ' in a background-like colour. A Window background gets
@@ -208,7 +208,7 @@ Partial Public Class frmMain
                                 ' the label first becomes visible at the second deuce, reading
                                 ' "Deuce :  2 times".
                                 DeuceCount = DeuceCount + 1
-                                If Me.Advtg = 0 Then
+                                If Me.Advtg = advInfo.ADVN Then
                                     Me.Label13.Text = "Deuce :  " & DeuceCount & " times"
                                     If DeuceCount = 2 Then
                                         Me.Label13.Visible = True
@@ -223,7 +223,7 @@ Partial Public Class frmMain
                             Else
                                 INCREMENT("TOP")
                             End If
-                        Case 2
+                        Case advInfo.NOAD
                             INCREMENT("TOP")
                         ' Case Else ends the game at once. Advtg returns to 1 for the next game
                         ' unless the last ListBox1 entry contains "CANCEL".
@@ -238,7 +238,7 @@ Partial Public Class frmMain
                                 ' throws.
                                 Me.Label13.Visible = True
                             Else
-                                Me.Advtg = 1
+                                Me.Advtg = advInfo.SEMI
                                 Me.Label13.ForeColor = SystemColors.ControlText
                             End If
                     End Select
@@ -249,7 +249,7 @@ Partial Public Class frmMain
 
         ' Per-point reset for FileMode below 2: the next serve is a first serve, the fault button
         ' is re-enabled, fault cancel is disabled, and end-change timing resumes.
-        If Me.FileMode < 2 Then
+        If Me.FileMode < acsInfo.IMPORT Then
             Me.FaultCount = 0
             Me.Label14.ForeColor = SystemColors.ControlText
             Me.Label14.Text = "First"
@@ -273,12 +273,12 @@ Partial Public Class frmMain
         If Me.GameCount1.Text = "" Then GameCount(0) = 0 Else GameCount(0) = CByte(Me.GameCount1.Text)
         If Me.GameCount2.Text = "" Then GameCount(1) = 0 Else GameCount(1) = CByte(Me.GameCount2.Text)
 
-        If FileMode < 2 Then TimeRecord("+", "P-2")
+        If FileMode < acsInfo.IMPORT Then TimeRecord("+", "P-2")
 
         If Me.rdoSUB_N.Checked = False Then Me.rdoSUB_N.Checked = True
-        If FileMode = 2 Then If EndChange Then Me.Timer1.Interval = 100
+        If FileMode = acsInfo.IMPORT Then If EndChange Then Me.Timer1.Interval = 100
 
-        If FileMode < 2 Then
+        If FileMode < acsInfo.IMPORT Then
             EndChange = 2
             endcWatch.Reset()
             Me.Timer1.Interval = 100
@@ -364,7 +364,7 @@ Partial Public Class frmMain
                         End If
                     End If
 
-                    If Me.FileMode < 2 Then
+                    If Me.FileMode < acsInfo.IMPORT Then
                         If Me.Srvcolor = True Then
                             SetPointColor()
                         End If
@@ -381,11 +381,11 @@ Partial Public Class frmMain
                     Me.Points2.Text = "40"
                     If Me.Points1.Text = "40" Then
                         Select Case Me.Advtg
-                            Case 1
+                            Case advInfo.SEMI
                                 Me.Label13.ForeColor = SystemColors.ControlText
                                 Me.Label13.Text = "SEMI ADVANTAGE"
                                 Me.Label13.Visible = True
-                            Case 2
+                            Case advInfo.NOAD
                                 Me.Label13.ForeColor = System.Drawing.Color.Red
                                 Me.Label13.Text = "NO ADVANTAGE"
                                 Me.Label13.Visible = True
@@ -396,9 +396,9 @@ Partial Public Class frmMain
                     ' Same Advtg meanings as ADDITION_T: 0 advantage, 1 semi, 2 none, and -1 semi
                     ' after one deuce.
                     Select Case Me.Advtg
-                        Case 0, 1
+                        Case advInfo.ADVN, advInfo.SEMI
                             If Me.Points1.Text = "40" Then
-                                If Me.FileMode < 2 Then
+                                If Me.FileMode < acsInfo.IMPORT Then
                                     If Me.Srvcolor = True Then
                                         If Me.Points1.BackColor <> SystemColors.Window Then
                                             If Me.sysInfo.caption.Contains("XP") Then
@@ -432,7 +432,7 @@ Partial Public Class frmMain
 
                                 Me.Label13.ForeColor = SystemColors.ControlText
                                 DeuceCount = DeuceCount + 1
-                                If Me.Advtg = 0 Then
+                                If Me.Advtg = advInfo.ADVN Then
                                     Me.Label13.Text = "Deuce :  " & DeuceCount & " times"
                                     If DeuceCount = 2 Then
                                         Me.Label13.Visible = True
@@ -446,7 +446,7 @@ Partial Public Class frmMain
                             Else
                                 INCREMENT("BTM")
                             End If
-                        Case 2
+                        Case advInfo.NOAD
                             INCREMENT("BTM")
 
                         Case Else
@@ -460,7 +460,7 @@ Partial Public Class frmMain
                                 ' read.
                                 Me.Label13.Visible = True
                             Else
-                                Me.Advtg = 1
+                                Me.Advtg = advInfo.SEMI
                                 Me.Label13.ForeColor = SystemColors.ControlText
                             End If
                     End Select
@@ -469,7 +469,7 @@ Partial Public Class frmMain
             End Select
         End If 'ーーー） TIEBREAK                                 ********************
 
-        If Me.FileMode < 2 Then
+        If Me.FileMode < acsInfo.IMPORT Then
             Me.FaultCount = 0
             Me.Label14.ForeColor = SystemColors.ControlText
             Me.Label14.Text = "First"

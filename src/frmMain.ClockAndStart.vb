@@ -34,7 +34,7 @@ Partial Public Class frmMain
         Calender.Text = systemTime.ToLongDateString    '今日の日付を表示
         Time.Text = systemTime.ToShortTimeString     '現在の時間を表示
 
-        If FileMode = 2 Then
+        If FileMode = acsInfo.IMPORT Then
             ImportFileDisp()
         ElseIf stopWatch.IsRunning Then
             '9時間59分59秒で計算はストップしてしまう
@@ -76,7 +76,7 @@ Partial Public Class frmMain
         End If
 
         ' The countdown runs only in modes 0 and 1, not in import mode.
-        If FileMode < 2 Then
+        If FileMode < acsInfo.IMPORT Then
 
             'End_Timeのカウントダウン
             If endcWatch.IsRunning AndAlso chkEC.Checked = True AndAlso EndChange Then   '自動チェンジエンド
@@ -356,7 +356,7 @@ Partial Public Class frmMain
                                   MessageBoxIcon.Exclamation)
                 Else
                     'ボタン等の配置
-                    If FileMode < 2 Then
+                    If FileMode < acsInfo.IMPORT Then
                         Timer1.Interval = 100
                         btnADD_T.Enabled = True
                         btnADD_B.Enabled = True
@@ -464,7 +464,7 @@ Partial Public Class frmMain
 
                 End If
             ElseIf btnSTART.Text = "STOP" Then
-                If FileMode < 2 Then
+                If FileMode < acsInfo.IMPORT Then
 
                     Dim scoreInfo As String
                     ' This is the space-separated STOP record. Fields run: end, sets, games,
@@ -533,8 +533,8 @@ Partial Public Class frmMain
                 btnSTART.Text = "START"
                 chk2UP.Enabled = True
                 chkEC_Synchro()
-                If FileMode < 2 Then
-                    If FileMode < 1 Then
+                If FileMode < acsInfo.IMPORT Then
+                    If FileMode < acsInfo.EXPORT Then
                         インポートToolStripMenuItem.Enabled = True
                     End If
                     If LicenseKey = 1 Then
@@ -577,7 +577,7 @@ Partial Public Class frmMain
                     Message.Text = "表示を再開する場合はスタートボタンをクリックして下さい。"
                 End If
                 ' In mode 1 every STOP also writes the log file.
-                If FileMode = 1 Then
+                If FileMode = acsInfo.EXPORT Then
                     LogFileMake()
                 End If
             End If

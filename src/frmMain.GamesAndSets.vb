@@ -26,7 +26,7 @@ Partial Public Class frmMain
 
             ' End-change timing only runs while FileMode is below 2; otherwise the checkbox is
             ' cleared so no timing is left pending.
-            If FileMode < 2 Then
+            If FileMode < acsInfo.IMPORT Then
                 'エンドチェンジ処理
                 EndChange = -1
                 endcWatch.Start()
@@ -113,12 +113,12 @@ Partial Public Class frmMain
             Me.KeyPreview = False
             Message.Text = Make_Status(side, "Game set and Match", SetCount(0), SetCount(1))
             'ファイルモードがオフ時のみ　2012/01/09
-            If FileMode < 2 Then
+            If FileMode < acsInfo.IMPORT Then
                 ' This "MATCH" entry is what CheckTotalGameCount looks for to stop the new-ball
                 ' notice.
                 TimeRecord("$", "MATCH")
                 '履歴リセットタイマのRESET
-                If FileMode = 1 Then
+                If FileMode = acsInfo.EXPORT Then
                     LogFileMake()
                 End If
                 btnLet.Visible = False
@@ -136,7 +136,7 @@ Partial Public Class frmMain
             Label2.BorderStyle = BorderStyle.Fixed3D
             FileMenuItem.Enabled = True
             インポートToolStripMenuItem.Enabled = True
-            If FileMode < 2 Then
+            If FileMode < acsInfo.IMPORT Then
                 ToolMenuItem.Enabled = True
                 If LicenseKey = 1 Then
                     エクスポートToolStripMenuItem.Enabled = True
@@ -213,7 +213,7 @@ Partial Public Class frmMain
                 Message.Text = "セット・ブレイクです。（エンド・チェンジは行ないません）"
             End If
             'ファイルモードがオフ時のみ　2012/01/09
-            If FileMode < 2 Then
+            If FileMode < acsInfo.IMPORT Then
                 SetN = "SET"
                 ' At least one set is done here, so the next set number starts at 2; 4 and 5 get
                 ' the "th" suffix.
@@ -257,7 +257,7 @@ Partial Public Class frmMain
             End Select
             If chkEC.Checked = True Then
 
-                If FileMode < 2 Then
+                If FileMode < acsInfo.IMPORT Then
 
                     ' EndChange tells a total above one (1) from the first game of the set (3);
                     ' the end-change watch starts in both cases.
@@ -270,7 +270,7 @@ Partial Public Class frmMain
                         End If
                         EndChange = 1
                     ElseIf g1 + g2 = 1 Then
-                        If FileMode < 2 Then
+                        If FileMode < acsInfo.IMPORT Then
                             EndChange = 3
                         End If
                         End_Time.BackColor = Color.Yellow
@@ -296,7 +296,7 @@ Partial Public Class frmMain
                 Case 3, 4
                     ServePstn = 1
             End Select
-            If FileMode < 2 Then
+            If FileMode < acsInfo.IMPORT Then
                 ' EndChange 4 marks that the ends change after the next game.
                 EndChange = 4
                 End_Time.BackColor = Color.Yellow
@@ -320,7 +320,7 @@ Partial Public Class frmMain
         End If
 
         'ファイルモードがオフ時のみ　2012/01/09
-        If FileMode < 2 Then
+        If FileMode < acsInfo.IMPORT Then
             Mch = "GAME"
             ' At least one game is done, so the next game number starts at 2.
             Select Case g1 + g2 + 1
@@ -470,11 +470,11 @@ Partial Public Class frmMain
         Dim NB_Pstn As Integer
 
         'FileMode解除時、ゲームが継続中でもニューボール表示を行なわない
-        If FileMode < 2 AndAlso Me.ListBox1.Items(Me.ListBox1.Items.Count - 1).Contains("MATCH") Then
+        If FileMode < acsInfo.IMPORT AndAlso Me.ListBox1.Items(Me.ListBox1.Items.Count - 1).Contains("MATCH") Then
             ' The match is over once the log holds the "MATCH" entry, so no new-ball notice is
             ' shown.
             Label13.Visible = False
-        ElseIf FileMode = 2 AndAlso Me.ListBox1.Items(TimeCount + 1).Contains("MATCH") Then
+        ElseIf FileMode = acsInfo.IMPORT AndAlso Me.ListBox1.Items(TimeCount + 1).Contains("MATCH") Then
             '履歴リセット時、ゲームが継続中でもニューボール表示を行なわない
             Label13.Visible = False
         Else
@@ -563,7 +563,7 @@ Partial Public Class frmMain
             Points1.ForeColor = SystemColors.Window
             Points2.ForeColor = SystemColors.Window
         Else
-            If FileMode < 2 AndAlso Srvcolor = True Then
+            If FileMode < acsInfo.IMPORT AndAlso Srvcolor = True Then
                 If sysInfo.caption.Contains("XP") Then
                     If PLAYER1.BackColor = SystemColors.GradientInactiveCaption Then
                         Points1.ForeColor = SystemColors.GradientInactiveCaption
@@ -625,7 +625,7 @@ Partial Public Class frmMain
         If ((Game(0) >= WinGames) Or (Game(1) >= WinGames)) And check Then
             '通常ポイント＋ゲーム ADDボタン選択
             'Set Break
-            If FileMode < 2 Then
+            If FileMode < acsInfo.IMPORT Then
                 If MessageBox.Show(Make_Status(side_of, "Game and Set", Game(0), Game(1)), "確認", MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Cancel Then
                     Select Case side
                         Case "TOP"
@@ -690,7 +690,7 @@ Partial Public Class frmMain
         Else
             'ポイント＋ゲーム ADDボタン選択
             'Game Break
-            If FileMode < 2 Then
+            If FileMode < acsInfo.IMPORT Then
                 If MessageBox.Show(Make_Status(side_of, "Game", Game(0), Game(1)), "確認", MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Cancel Then
                     Select Case side
                         Case "TOP"

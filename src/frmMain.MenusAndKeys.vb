@@ -61,7 +61,7 @@ Partial Public Class frmMain
         End If
         Call Text_Clear(True)  '##### ７個のﾃｷｽﾄﾎﾞｯｸｽ🡒空白 ﾎﾟｲﾝﾀｰをﾃｷｽﾄﾎﾞｯｸｽ()へ移動 
         TimeCount = 0
-        FileMode = 0           '--- Input&Outputをｸﾘｱ
+        FileMode = acsInfo.NoFile           '--- Input&Outputをｸﾘｱ
         OutputFile = ""
         InputFile = ""
         TieBreak = False '#### 追加 タイブレーク##################
@@ -87,7 +87,7 @@ Partial Public Class frmMain
         Call PB_REFRESH()
         CtD.Dispose() '####<NEW> 2013/04/28 [+H]
         '#### <NEW> ログの作成 2013/04/28 [+H]#####################
-        If FileMode < 2 Then
+        If FileMode < acsInfo.IMPORT Then
             If chk2UP.Checked Then sgc = "1"
             ' Clearing the list drops every entry recorded so far, not just an earlier header.
             ListBox1.Items.Clear() '一連のデータをリストボックスへ出力
@@ -179,7 +179,7 @@ Partial Public Class frmMain
         CoinToss(1) = False    '####2012/02/05' 
         '#### <NEW> ログの作成 2013/04/28 [+H]#####################
         ' The log is started again from its header only while no point has been logged.
-        If FileMode < 2 AndAlso ListBox1.FindString("+ ") = ListBox.NoMatches Then
+        If FileMode < acsInfo.IMPORT AndAlso ListBox1.FindString("+ ") = ListBox.NoMatches Then
             If chk2UP.Checked Then sgc = "1"
             ListBox1.Items.Clear() '一連のデータをリストボックスへ出力
             ListBox1.Items.Add(Me.Text)

@@ -49,7 +49,7 @@ Partial Public Class frmMain
                     ' to 127.
                     Dim D As String() = ListBox1.Items.Item(3).split("-")
                     SetC = CSByte(D(0)) : GameC = CSByte(D(1))
-                    If D.Length > 2 Then Advtg = CSByte(D(2)) Else Advtg = 0
+                    If D.Length > 2 Then Advtg = CSByte(D(2)) Else Advtg = advInfo.ADVN
                     ' A fourth field of 0 clears chk2UP and any other value sets it. Without that
                     ' field, chk2UP is set only when GameC is 6 or more.
                     If D.Length > 3 Then If D(3) = 0 Then chk2UP.Checked = False Else chk2UP.Checked = True Else If GameC < 6 Then chk2UP.Checked = False Else chk2UP.Checked = True
@@ -69,7 +69,7 @@ Partial Public Class frmMain
                         PLAYER2.Text = ListBox1.Items.Item(3) & vbCrLf & ListBox1.Items.Item(4)
                         Dim D As String() = ListBox1.Items.Item(5).split("-")
                         SetC = CSByte(D(0)) : GameC = CSByte(D(1))
-                        If D.Length > 2 Then Advtg = CSByte(D(2)) Else Advtg = 0
+                        If D.Length > 2 Then Advtg = CSByte(D(2)) Else Advtg = advInfo.ADVN
                         If D.Length > 3 Then If D(3) = 0 Then chk2UP.Checked = False Else chk2UP.Checked = True Else If GameC < 6 Then chk2UP.Checked = False Else chk2UP.Checked = True
 
 
@@ -83,7 +83,7 @@ Partial Public Class frmMain
                         PLAYER2.Text = ListBox1.Items.Item(2)
                         Dim D As String() = ListBox1.Items.Item(3).split("-")
                         SetC = CSByte(D(0)) : GameC = CSByte(D(1))
-                        If D.Length > 2 Then Advtg = CSByte(D(2)) Else Advtg = 0
+                        If D.Length > 2 Then Advtg = CSByte(D(2)) Else Advtg = advInfo.ADVN
                         If D.Length > 3 Then If D(3) = 0 Then chk2UP.Checked = False Else chk2UP.Checked = True Else If GameC < 6 Then chk2UP.Checked = False Else chk2UP.Checked = True
 
 
@@ -251,14 +251,14 @@ Partial Public Class frmMain
                         ' Advtg 2 at 40-40 shows NO ADVANTAGE. Advtg 1 at 40-40 after more than
                         ' one deuce is switched to -1 and shown in red. Otherwise Advtg 1 at 40-40
                         ' or AD shows the label in black.
-                        If Advtg = 2 AndAlso Points1.Text = "40" AndAlso Points2.Text = "40" Then
+                        If Advtg = advInfo.NOAD AndAlso Points1.Text = "40" AndAlso Points2.Text = "40" Then
                             Label13.ForeColor = Color.Red : Label13.Text = "NO ADVANTAGE" : Label13.Visible = True
 
-                        ElseIf Advtg = 1 AndAlso DeuceCount > 1 AndAlso (Points1.Text = "40" AndAlso Points2.Text = "40") Then
+                        ElseIf Advtg = advInfo.SEMI AndAlso DeuceCount > 1 AndAlso (Points1.Text = "40" AndAlso Points2.Text = "40") Then
                             Advtg = -1
                             Label13.ForeColor = Color.Red : Label13.Text = "SEMI ADVANTAGE" : Label13.Visible = True
                         Else
-                            If Advtg = 1 Then
+                            If Advtg = advInfo.SEMI Then
                                 If Points1.Text = "40" AndAlso Points2.Text = "40" OrElse Points1.Text = "AD" OrElse Points2.Text = "AD" Then
                                     Label13.ForeColor = SystemColors.ControlText : Label13.Text = "SEMI ADVANTAGE" : Label13.Visible = True
                                     ' Without this jump the Advtg = 0 test below would fail for
@@ -269,7 +269,7 @@ Partial Public Class frmMain
 
                             End If
 
-                            If Advtg = 0 AndAlso DeuceCount > 1 Then
+                            If Advtg = advInfo.ADVN AndAlso DeuceCount > 1 Then
                                 Label13.ForeColor = SystemColors.ControlText : Label13.Text = "Deuce :  " & DeuceCount & " times" : Label13.Visible = True
                             Else
                                 Label13.Visible = False
@@ -405,7 +405,7 @@ skip:
         Dim frmRtn As New frmFile
         btnSTART.Enabled = True
         If from_orExport = True Then
-            FileMode = 1
+            FileMode = acsInfo.EXPORT
             OutputFile = ExFileName(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
             インポートToolStripMenuItem.Enabled = False
             If LicenseKey = 1 Then エクスポートToolStripMenuItem.Enabled = True
@@ -414,7 +414,7 @@ skip:
         Else
             FileMode = -1
             frmRtn.ShowDialog()
-            If FileMode <> 0 Then
+            If FileMode <> acsInfo.NoFile Then
                 インポートToolStripMenuItem.Enabled = False
                 If TimeD.Text = "00:00:00" Then プレイヤーToolStripMenuItem.Enabled = False Else ToolMenuItem.Enabled = False
             Else

@@ -37,7 +37,7 @@ Partial Public Class frmMain
                 ' FileMode below 2 is live scoring, and 2 or more replays. NumericUpDown2 and its
                 ' labels are reset before the prompt, so they stay changed even when Cancel is
                 ' chosen. pClock is reset only after OK.
-                If FileMode < 2 Then
+                If FileMode < acsInfo.IMPORT Then
                     NumericUpDown2.Value = 30
                     Label11.Text = "SET"
                     Label11.ForeColor = SystemColors.ControlText
@@ -89,7 +89,7 @@ Partial Public Class frmMain
                 ReStartGameCount = 0
                 OffsetGameCount = 0
 
-                If FileMode < 2 Then
+                If FileMode < acsInfo.IMPORT Then
                     btnADD_T.Enabled = True
                     btnADD_B.Enabled = True
                     rdoSUB_N.Enabled = True
@@ -151,7 +151,7 @@ Partial Public Class frmMain
                 Message.ForeColor = SystemColors.ControlText
                 Message.Text = "次のゲームの後、エンド・チェンジです。"
                 TieBreak = False
-                If FileMode < 2 Then
+                If FileMode < acsInfo.IMPORT Then
                     ' The first six log lines form a header: form title, both names,
                     ' set-game-advantage-2UP, the first-server line and a blank.
                     ' chk2UP_CheckedChanged rewrites item 3 in place, so this order must be kept.
@@ -252,7 +252,7 @@ Partial Public Class frmMain
         ' The serve shading is only reapplied to a score box that is already shaded. A box at
         ' Window is left as it is.
         If rdoSUB_N.Checked Then
-            If FileMode < 2 AndAlso Srvcolor Then
+            If FileMode < acsInfo.IMPORT AndAlso Srvcolor Then
                 If sysInfo.caption.Contains("XP") Then
                     If PLAYER1.BackColor = SystemColors.GradientInactiveCaption Then
                         If Points1.BackColor <> SystemColors.Window Then
@@ -307,7 +307,7 @@ Partial Public Class frmMain
             ElseIf Points1.Text = "0" Then
                 rdoSUB_N.Checked = True
             Else
-                If FileMode < 2 AndAlso Srvcolor Then
+                If FileMode < acsInfo.IMPORT AndAlso Srvcolor Then
                     If sysInfo.caption.Contains("XP") Then
                         If PLAYER2.BackColor = SystemColors.GradientInactiveCaption Then
                             Points2.BackColor = SystemColors.GradientInactiveCaption
@@ -336,7 +336,7 @@ Partial Public Class frmMain
             ElseIf Points2.Text = "0" Then
                 rdoSUB_N.Checked = True
             Else
-                If FileMode < 2 AndAlso Srvcolor Then
+                If FileMode < acsInfo.IMPORT AndAlso Srvcolor Then
                     If sysInfo.caption.Contains("XP") Then
                         If PLAYER1.BackColor = SystemColors.GradientInactiveCaption Then
                             Points1.BackColor = SystemColors.GradientInactiveCaption
@@ -392,7 +392,7 @@ Partial Public Class frmMain
         Dim TwoUp As String = "0"
 
         ' Rewrites the header only once item 3 exists, and never when FileMode is 2 or more.
-        If ListBox1.Items.Count > 3 AndAlso FileMode < 2 Then
+        If ListBox1.Items.Count > 3 AndAlso FileMode < acsInfo.IMPORT Then
             If chk2UP.Checked Then TwoUp = "1"
             ListBox1.Items.RemoveAt(3)
             ListBox1.Items.Insert(3, SetC & "-" & GameC & "-" & Advtg & "-" & TwoUp)
@@ -567,7 +567,7 @@ Partial Public Class frmMain
         ' The end-change rest time is counted only in live mode. During replay chkEC is cleared
         ' instead, which also raises chkEC_CheckedChanged.
         If chkEC.Checked Then
-            If FileMode < 2 Then
+            If FileMode < acsInfo.IMPORT Then
                 EndChange = 2
                 endcWatch.Start()
                 EndTimeChange = True
@@ -592,7 +592,7 @@ Partial Public Class frmMain
             Message.BackColor = SystemColors.Control
             Message.ForeColor = SystemColors.ControlText
             Message.Text = "エンド・チェンジです。"
-            If FileMode < 2 Then
+            If FileMode < acsInfo.IMPORT Then
                 ' MessageBox.Show blocks until OK is pressed. End_Time stays yellow with EndChange
                 ' at 3.
                 EndChange = 3

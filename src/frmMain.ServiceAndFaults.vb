@@ -17,7 +17,7 @@ Partial Public Class frmMain
         RECORD = 3
     End Enum
 
-    Private Enum advInfo As Integer 'シンクの保存方法
+    Private Enum advInfo As Integer
         ADVN = 0
         SEMI = 1
         NOAD = 2
@@ -76,7 +76,7 @@ Partial Public Class frmMain
     ''' is set to poll every 100 ms.
     ''' </summary>
     Private Sub ResetWhileService(Optional ByVal mode As SByte = 5, Optional ByVal clrflag As Boolean = False)
-        If FileMode < 2 Then
+        If FileMode < acsInfo.IMPORT Then
             EndChange = mode
 
             ' The clrflag flag paints End_Time yellow. Without it, only a red End_Time goes back
@@ -192,11 +192,11 @@ Partial Public Class frmMain
                 プレイヤーToolStripMenuItem.Enabled = True
             End If
             btnSTART.Focus()
-        ElseIf FileMode = 1 Then
+        ElseIf FileMode = acsInfo.EXPORT Then
             MessageBox.Show("現在、エクスポートにてスコアリング中です。", "注　意", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-        ElseIf FileMode = 2 Then
+        ElseIf FileMode = acsInfo.IMPORT Then
             MessageBox.Show("現在、インポートにてシミュレーション中です。", "注　意", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-        ElseIf FileMode = 0 Then
+        ElseIf FileMode = acsInfo.NoFile Then
             MessageBox.Show("　現在、スコアリング中です。", "注　意", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
     End Sub

@@ -251,7 +251,7 @@ InfoErr:
         Dim zD As String = ""
         ' Only in recording mode. A STOP record is written only when the last log line is not
         ' MATCH, STOP or END, so a finished or already stopped match gets no second STOP.
-        If FileMode = 1 Then
+        If FileMode = acsInfo.EXPORT Then
             If ListBox1.Items.Count <> 0 Then
                 zD = ListBox1.Items(ListBox1.Items.Count - 1)
                 If zD.Contains("MATCH") = True _
@@ -307,7 +307,7 @@ InfoErr:
         End With
 
         ' frmFile sets FileMode. A 0 after the dialog means leave import mode.
-        If FileMode <> 0 Then
+        If FileMode <> acsInfo.NoFile Then
             Timer1.Enabled = False
             ToolMenuItem.Enabled = False
             ListBox1.Items.Clear()
@@ -333,7 +333,7 @@ InfoErr:
                     chkBackColor.Visible = False
                     chkTieBreak.Visible = False
                     ' Serve colouring on resume only for FileMode below 2.
-                    If FileMode < 2 Then
+                    If FileMode < acsInfo.IMPORT Then
                         If Srvcolor = True Then Call SetPointColor()
                     End If
                     Exit Sub
@@ -366,7 +366,7 @@ InfoErr:
         btnSTART.Focus()
         Exit Sub
 flerr:
-        FileMode = 0
+        FileMode = acsInfo.NoFile
         MessageBox.Show( _
         " 形式の異なるファイルが読み込まれました。" & vbCrLf & _
         vbCrLf & _
@@ -393,7 +393,7 @@ flerr:
         FrstSrvPstn = 0
         Call PB_REFRESH()
         TimeCount = 0
-        FileMode = 0
+        FileMode = acsInfo.NoFile
         OutputFile = ""
         InputFile = ""
         ' Only the highlighted player is reset. The other is already at Window.
@@ -451,7 +451,7 @@ flerr:
         If SV.Length > 2 Then
             Advtg = SV(2)
         Else
-            Advtg = 0
+            Advtg = advInfo.ADVN
         End If
         If SV.Length > 3 Then
             If SV(3) = 0 Then

@@ -101,7 +101,7 @@ Partial Public Class frmMain
                 ' In the deciding set (third of three or fifth of five) the prompt says no
                 ' tie-break will be played, and answering No is what starts one. In other sets,
                 ' answering Yes starts it.
-                If FileMode < 2 Then  ' FileMode = 0, 1
+                If FileMode < acsInfo.IMPORT Then  ' FileMode = 0, 1
                     If ruleTie Then
                         If MessageBox.Show("★★★ タイ・ブレイクは行ないません！ ★★★     " _
                          , "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = _
@@ -245,7 +245,7 @@ Partial Public Class frmMain
         TieBreak = True
         CheckTotalGameCount(False)
 
-        If FileMode < 2 Then
+        If FileMode < acsInfo.IMPORT Then
             ' Not logged during replay, so the file's own TIE BREAK line is not written twice.
             ' check_TIEBREAK reads this line back on replay.
             TimeRecord("#", String.Format("TIE BREAK {0}", TbreakC))
@@ -410,7 +410,7 @@ Partial Public Class frmMain
                         Points1.Text = "0"
 
                         If Points2.Text = "0" Then
-                            If FileMode < 2 AndAlso Srvcolor Then
+                            If FileMode < acsInfo.IMPORT AndAlso Srvcolor Then
                                 If Points1.BackColor <> SystemColors.Window Then
                                     Points1.BackColor = SystemColors.Window
                                 End If
@@ -436,7 +436,7 @@ Partial Public Class frmMain
                 End Select
 
                 ' Log entries are skipped while replaying from file (FileMode 2 or more).
-                If FileMode < 2 Then TimeRecord("-", "P-1")
+                If FileMode < acsInfo.IMPORT Then TimeRecord("-", "P-1")
                 ' Called with the scores after the undo, so the serve marker follows the new total.
                 Call TieReplaceServer(pts(0), pts(1))
 
@@ -448,7 +448,7 @@ Partial Public Class frmMain
 
                         Points2.Text = "0"
                         If Points1.Text = "0" Then
-                            If FileMode < 2 AndAlso Srvcolor Then
+                            If FileMode < acsInfo.IMPORT AndAlso Srvcolor Then
                                 If Points1.BackColor <> SystemColors.Window Then
                                     Points1.BackColor = SystemColors.Window
                                 End If
@@ -472,7 +472,7 @@ Partial Public Class frmMain
 
                 End Select
 
-                If FileMode < 2 Then TimeRecord("-", "P-2")
+                If FileMode < acsInfo.IMPORT Then TimeRecord("-", "P-2")
                 Call TieReplaceServer(pts(0), pts(1))
 
             End If
@@ -508,7 +508,7 @@ Partial Public Class frmMain
                         Points1.TextAlign = ContentAlignment.MiddleCenter
                         Points1.Text = "0"
                         If Points2.Text = "0" Then '（2点差が同等？なので？）
-                            If FileMode < 2 AndAlso Srvcolor Then
+                            If FileMode < acsInfo.IMPORT AndAlso Srvcolor Then
                                 If Points1.BackColor <> SystemColors.Window Then
                                     Points1.BackColor = SystemColors.Window
                                 End If
@@ -529,7 +529,7 @@ Partial Public Class frmMain
                         ' Dropping from 40 to 30 ends any deuce, so the deuce label and counter
                         ' are reset.
                         DeuceCount = 1
-                        If Advtg < 0 Then Advtg = 1
+                        If Advtg < 0 Then Advtg = advInfo.SEMI
 
                     Case "AD"
                         ' Going back from AD to 40 restores the 139-point font and the opponent's
@@ -539,7 +539,7 @@ Partial Public Class frmMain
                         Points2.ForeColor = SystemColors.ControlText
                 End Select
 
-                If FileMode < 2 Then TimeRecord("-", "P-1")
+                If FileMode < acsInfo.IMPORT Then TimeRecord("-", "P-1")
 
             ElseIf rdoSUB_B.Checked Or btn < 0 Then 'プレイヤー２が選択中
 
@@ -549,7 +549,7 @@ Partial Public Class frmMain
                         Points2.Text = "0"
 
                         If Points1.Text = "0" Then
-                            If FileMode < 2 AndAlso Srvcolor Then
+                            If FileMode < acsInfo.IMPORT AndAlso Srvcolor Then
                                 If Points1.BackColor <> SystemColors.Window Then
                                     Points1.BackColor = SystemColors.Window
                                 End If
@@ -569,14 +569,14 @@ Partial Public Class frmMain
                         Label13.Visible = False
                         Label13.ForeColor = SystemColors.ControlText
                         DeuceCount = 1
-                        If Advtg < 0 Then Advtg = 1
+                        If Advtg < 0 Then Advtg = advInfo.SEMI
                     Case "AD"
                         Points2.Font = New Font("Microsoft Sans Serif", 139.0!)
                         Points2.Text = "40"
                         Points1.ForeColor = SystemColors.ControlText
                 End Select
 
-                If FileMode < 2 Then TimeRecord("-", "P-2")
+                If FileMode < acsInfo.IMPORT Then TimeRecord("-", "P-2")
 
             End If
 
@@ -706,11 +706,11 @@ Partial Public Class frmMain
         ' △の中の丸: 赤はレコード(FileMode 1)、青はシミュレーション(2)、黄は保存中(3)、0 は丸なし
         e.Graphics.Clear(SystemColors.Control)
         Select Case FileMode
-            Case 1
+            Case acsInfo.EXPORT
                 e.Graphics.FillEllipse(Brushes.Red, 6, 3, 5, 5)
-            Case 2
+            Case acsInfo.IMPORT
                 e.Graphics.FillEllipse(Brushes.Blue, 6, 3, 5, 5)
-            Case 3
+            Case acsInfo.RECORD
                 e.Graphics.FillEllipse(Brushes.Yellow, 6, 3, 5, 5)
         End Select
         e.Graphics.DrawPolygon(Pens.Black, New Point() {New Point(8, 0), New Point(0, 8), New Point(16, 8)})
@@ -746,8 +746,8 @@ Partial Public Class frmMain
     Private Sub LogFileMake()
         ' FileMode is 3 for the duration of the save so PictureBox5 repaints in its saving state;
         ' the original value is put back afterwards.
-        Dim mode As SByte = FileMode 'オーナードローするために一時的にFileModeを+2
-        FileMode = 3
+        Dim mode As SByte = FileMode 'オーナードローするために一時的にFileModeを保存中にする
+        FileMode = acsInfo.RECORD
         PictureBox5.Refresh()
 
         Dim idx As Integer
