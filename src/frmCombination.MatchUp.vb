@@ -124,7 +124,7 @@ Partial Public Class frmCombination
                           "(" & Dmatch(index, 9, 3).ToString & ") " & Add_ComboBox(Dmatch(index, 9, 3)).Text
         End If
 
-        '８過去対戦のチェック
+        '過去対戦のチェック
         goNextCheck(True, False)
     End Sub
 

@@ -15,7 +15,7 @@ Partial Public Class frmCombination
         For i = 0 To (NumericUpDown4.Value * 2) - 1
             If flag Then
                 ' "0" fills the box without meaning a score, so the box no longer counts as empty.
-                c(i).Text = "0"    '消してないよ！
+                c(i).Text = "0"
             Else
                 c(i).Text = ""
             End If

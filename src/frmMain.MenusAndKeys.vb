@@ -1,10 +1,6 @@
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    '##### ゲーム課金対応 ---------------
-    '###############$$$###############
-
-
     ''' <summary>
     ''' [ファイル]-[選手名]メニューのイベント
     ''' </summary>

@@ -1,8 +1,6 @@
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-#Region " METHODS (off)  Private Methods"
-
     Private Sub btnReStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReStart.Click
 
         Dim TwoUp As String = "0"
@@ -693,7 +691,5 @@ Partial Public Class frmMain
             End If
         End If
     End Sub
-
-#End Region
 
 End Class
