@@ -1,6 +1,4 @@
 Partial Class frmCombination
-    Inherits System.Windows.Forms.Form
-
     Friend WithEvents CmbNo01 As System.Windows.Forms.ComboBox
     Friend WithEvents LblNo01 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label

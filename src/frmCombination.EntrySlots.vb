@@ -1,6 +1,4 @@
 Partial Public Class frmCombination
-    Inherits System.Windows.Forms.Form
-
     Private Sub frmCombination_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         frmMain.マッチアップToolStripMenuItem.Enabled = True  'マッチアップメニューが使用出来る状態にする
         Me.Dispose()

@@ -1,6 +1,4 @@
 Partial Public Class frmCombination
-    Inherits System.Windows.Forms.Form
-
 #Region "イベント"
 
     '*************************************************

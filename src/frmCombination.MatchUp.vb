@@ -2,8 +2,6 @@ Option Explicit On
 Imports System.Management
 
 Partial Public Class frmCombination
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' Fills the matchup controls for the chosen mode, then runs the past-matchup check. League
     ''' mode writes slot names into the combo boxes; singles and doubles write into the Pair labels.

@@ -1,8 +1,6 @@
 Imports System.IO
 
 Partial Public Class frmCombination
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' Advances the doubles sequence by one step. The highlighted pair (BackColor other than
     ''' Window) marks the match just played: its highlight is cleared and c1/c2 are stored as its

@@ -1,6 +1,4 @@
 Partial Public Class frmCombination
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' Finishes the highlighted league match and moves to the next row of cmbHnn/cmbVnn. The
     ''' current match is the first row, top-down, whose cmbH BackColor is not SystemColors.Window,

@@ -1,6 +1,4 @@
 Partial Public Class frmCombination
-    Inherits System.Windows.Forms.Form
-
     Private MaxNumber As Integer = 0
     Private Lsingles(,) As Integer = {{0, 0}, {0, 0}}
     Private Ldoubles(,) As Integer = {{0, 0}, {0, 0}}

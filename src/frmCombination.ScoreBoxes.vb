@@ -1,8 +1,6 @@
 Imports System.Text
 Imports System.IO
 Partial Public Class frmCombination
-    Inherits System.Windows.Forms.Form
-
     Private Sub cmbVgroup_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbVgroup.SelectedIndexChanged
         Dim strinfo As String
         ' The first entry is the shared player list, and the second is a folder prefix that is

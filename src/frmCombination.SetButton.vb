@@ -1,6 +1,4 @@
 Partial Public Class frmCombination
-    Inherits System.Windows.Forms.Form
-
     'メンバークリア（Scoreset）
     Private Sub ScoreSet_Clear(ByVal flag As Boolean)
 

@@ -1,8 +1,6 @@
 Imports System.Management
 
 Partial Public Class frmMain
-    Inherits System.Windows.Forms.Form
-
     Private Sub ADDITION_T()
 
         ' An empty game label counts as 0. Non-numeric text throws in CByte.

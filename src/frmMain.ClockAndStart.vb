@@ -1,8 +1,6 @@
 Imports System.Management
 
 Partial Public Class frmMain
-    Inherits Form
-
     '---------------
     'クロック処理
 
@@ -85,7 +83,7 @@ Partial Public Class frmMain
                     ' elapsed second at which the label turns yellow. For example, EndChangeTime
                     ' 90 with NumericUpDown1 at 20 turns yellow at 70.
                     endChangeFlash(0) = EndChangeTime
-                    endChangeFlash(1) = Convert.ToInt32(System.Decimal.Subtract(endChangeFlash(0), NumericUpDown1.Value))
+                    endChangeFlash(1) = CInt(endChangeFlash(0) - NumericUpDown1.Value)
                 ElseIf EndChange = 2 Then                       'ポイント間
                     endChangeFlash(0) = 60
                     endChangeFlash(1) = PointTime
@@ -119,7 +117,7 @@ Partial Public Class frmMain
                     endChangeFlash(0) = SetBreakTime
                     ' Set-break yellow starts NumericUpDown2 seconds before SetBreakTime; 120 and
                     ' 30 give 90.
-                    endChangeFlash(1) = Convert.ToInt32(System.Decimal.Subtract(endChangeFlash(0), NumericUpDown2.Value))
+                    endChangeFlash(1) = CInt(endChangeFlash(0) - NumericUpDown2.Value)
                 End If
 
                 ' Both branches run the same steps. Only the system colour treated as the label's
@@ -391,7 +389,7 @@ Partial Public Class frmMain
                         ImportFileDisp()
                         ' In import mode each tick advances the display; NumericUpDown2 at 5 gives
                         ' 500 ms per tick.
-                        Timer1.Interval = Convert.ToInt32(System.Decimal.Multiply(NumericUpDown2.Value, 100))
+                        Timer1.Interval = CInt(NumericUpDown2.Value * 100)
                         Timer1.Enabled = True
                     End If
 

@@ -5,8 +5,6 @@ Imports System.Runtime.InteropServices
 
 
 Partial Public Class frmMain
-    Inherits System.Windows.Forms.Form
-
 
     ''' <summary>
     ''' セット・ブレイク、マッチの時の処理

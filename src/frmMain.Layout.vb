@@ -5,8 +5,6 @@ Imports System.Threading
 Imports System.Management
 
 Partial Public Class frmMain
-    Inherits System.Windows.Forms.Form
-
 #Region "▽Designer"
 
     ' メモ: 以下のプロシージャは Windows フォーム デザイナーで必要です。

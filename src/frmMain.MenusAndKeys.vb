@@ -1,6 +1,4 @@
 Partial Public Class frmMain
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' [ファイル]-[選手名]メニューのイベント
     ''' </summary>

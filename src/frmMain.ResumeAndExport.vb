@@ -1,8 +1,6 @@
 Imports System.Drawing.Font
 Imports System.Management
 Partial Public Class frmMain
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' Returns True only when Yes is chosen and the match state has been restored for recording. No
     ''' and Cancel, including closing the dialog, return False.

@@ -1,6 +1,4 @@
 Partial Public Class frmMain
-    Inherits System.Windows.Forms.Form
-
     Private Sub btnReStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReStart.Click
 
         Dim TwoUp As String = "0"

@@ -5,8 +5,6 @@ Imports System.Management 'ハードウエアＯＳ名称情報を取得する�
 
 
 Partial Public Class frmMain
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' These values match FileMode, so FileMode &lt; 2 means no file or export.
     ''' </summary>

@@ -1,8 +1,6 @@
 Imports System.Management
 Imports System.IO
 Partial Public Class frmMain
-    Inherits System.Windows.Forms.Form
-
     Private Sub SysInfoGet(ByVal container As Control)
         On Error GoTo InfoErr
         Dim cQuery As New ManagementClass("Win32_OperatingSystem")

@@ -2,8 +2,6 @@ Imports System.IO
 Imports System.Management
 
 Partial Public Class frmMain
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' Decides whether a tie-break starts. With directselect, the user chose it from the checkbox;
     ''' otherwise the game counts g1 and g2 are checked against GameC.
