@@ -116,6 +116,7 @@ Partial Public Class frmMain
     ''' 0:None
     ''' 1:Output(Export)
     ''' 2:Input(Import)
+    ''' 3:保存中 (acsInfo)
     ''' </summary>
     Public FileMode As SByte = 0
 
@@ -165,8 +166,8 @@ Partial Public Class frmMain
     ''' アドバンテージコード
     ''' </summary>
     ''' <remarks>
-    ''' False:アドバンテージあり
-    ''' True:アドバンテージなし
+    ''' 0:アドバンテージあり 1:セミアドバンテージ 2:アドバンテージなし (advInfo)
+    ''' -1:デュースに戻ったセミアドバンテージ
     ''' </remarks>
     Public Advtg As SByte = 0
 
