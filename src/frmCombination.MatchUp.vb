@@ -1,5 +1,4 @@
 Option Explicit On
-Imports System.Management
 
 Partial Public Class frmCombination
     ''' <summary>

@@ -1,4 +1,3 @@
-Imports System.Text
 Imports System.IO
 Partial Public Class frmCombination
     Private Sub cmbVgroup_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbVgroup.SelectedIndexChanged

@@ -1,5 +1,3 @@
-Imports System.ComponentModel
-
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmCombination
     Inherits System.Windows.Forms.Form

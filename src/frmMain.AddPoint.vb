@@ -1,5 +1,3 @@
-Imports System.Management
-
 Partial Public Class frmMain
     Private Sub ADDITION_T()
 

@@ -1,8 +1,4 @@
 Option Explicit On
-Imports System.IO
-Imports System.Management
-Imports System.Runtime.InteropServices
-
 
 Partial Public Class frmMain
 

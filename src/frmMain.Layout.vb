@@ -1,9 +1,3 @@
-Imports Microsoft.Win32
-Imports Microsoft.VisualBasic.FileIO
-Imports System.Drawing.Printing
-Imports System.Threading
-Imports System.Management
-
 Partial Public Class frmMain
 #Region "▽Designer"
 

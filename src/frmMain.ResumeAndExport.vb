@@ -1,5 +1,3 @@
-Imports System.Drawing.Font
-Imports System.Management
 Partial Public Class frmMain
     ''' <summary>
     ''' Returns True only when Yes is chosen and the match state has been restored for recording. No

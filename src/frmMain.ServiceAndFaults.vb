@@ -1,9 +1,3 @@
-Imports System.Threading
-Imports System.IO
-Imports System.Runtime.InteropServices
-Imports System.Management 'ハードウエアＯＳ名称情報を取得する名前空間
-
-
 Partial Public Class frmMain
     ''' <summary>
     ''' These values match FileMode, so FileMode &lt; 2 means no file or export.

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Management
 
 Partial Public Class frmMain
     ''' <summary>

@@ -1,8 +1,3 @@
-Imports System.Threading
-Imports System.Runtime.InteropServices
-Imports System.IO
-
-
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
